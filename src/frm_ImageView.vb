@@ -1,0 +1,23 @@
+Imports DevExpress.XtraEditors.Controls
+
+Public Class frm_ImageView
+    Public Sub New(ByVal image As ImageSlider)
+        InitializeComponent()
+        ' Pictures keep the source slider's order.
+        For Each resim As Image In image.Images
+            imageSlider1.Images.Add(resim)
+        Next
+    End Sub
+    ''' <summary>
+    ''' A missing picture box or empty picture leaves the slider with no pictures.
+    ''' </summary>
+    Public Sub New(ByVal image As DevExpress.XtraEditors.PictureEdit)
+        ' Bu çağrı tasarımcı için gereklidir.
+        InitializeComponent()
+        ' InitializeComponent() çağrısından sonra gereken işlemleri ekleyin.
+        If image IsNot Nothing AndAlso image.Image IsNot Nothing Then
+            imageSlider1.Images.Add(image.Image)
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frm_sofor_karti
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

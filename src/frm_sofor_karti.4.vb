@@ -1,0 +1,61 @@
+Imports System.Data.OleDb
+Imports System.Data.SqlClient
+Imports DevExpress.XtraGrid
+Imports ObredexCommon.Obredex
+Imports ObredexForms
+
+
+Partial Public Class frm_sofor_karti
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub txtid_TextChanged(sender As Object, e As EventArgs) Handles txtid.TextChanged
+        Try
+            ' A whitespace-only id counts as no loaded record, so delete and print stay disabled
+            ' until a real id is present.
+            If txtid.Text.Trim <> "" Then
+                btnSil.Enabled = True
+                btnYazdir.Enabled = True
+            Else
+                btnSil.Enabled = False
+                btnYazdir.Enabled = False
+            End If
+        Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
+    End Sub
+
+    Private Sub BarButtonItem7_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYazdir.ItemClick
+        Try
+            Dim ds As Form = New FrmListDizaynTip(Enums.Design.Moduller.SOFOR_KARTI, txtid.Text.Trim, "", "")
+            ds.ShowDialog()
+        Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
+    End Sub
+
+    Private Sub txtlogo_DoubleClick(sender As Object, e As EventArgs) Handles txtlogo.DoubleClick
+        Try
+            ' The viewer opens only when the slider holds at least one image; an empty slider
+            ' ignores the double-click.
+            If txtlogo.Images.Count = 0 Then
+            Else
+                Dim ds As Form = New frm_ImageView(txtlogo)
+                ds.ShowDialog()
+            End If
+        Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
+    End Sub
+
+    Private Sub btnKayitBilgisi_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKayitBilgisi.ItemClick
+        Try
+            ' This button is not tied to the id field, so an empty or non-numeric id makes CInt
+            ' throw, which the Catch reports through Msg.Hata.
+            Dim ds As Form = New frm_arac_kayitbil(CInt(txtid.Text.Trim))
+            ds.ShowDialog()
+
+        Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
+    End Sub
+End Class
