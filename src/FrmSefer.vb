@@ -29,7 +29,23 @@ Public Class FrmSefer
             Dim adp As New SqlDataAdapter(Cmd)
             Dim tablo2 As New DataTable
             adp.Fill(tablo2)
+            ' Both staff lookups list the HR database's staff; the destination lookup lists the
+            ' destinations of earlier trips.
+            Dim personel As New DataTable
+            Cmd.CommandText = "Select PERID,PERADI From " & IKName & "..TIK_PERSONEL WITH(NOLOCK)"
+            adp.Fill(personel)
+            Dim yerler As New DataTable
+            Cmd.CommandText = "select GOREVYER FROM " & SirketName & "..TARC_SEFER group by GOREVYER"
+            adp.Fill(yerler)
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            For Each secim As DevExpress.XtraEditors.LookUpEdit In {txtGorevlendiren, txtGorevli}
+                secim.Properties.DataSource = personel
+                secim.Properties.ValueMember = "PERID"
+                secim.Properties.DisplayMember = "PERADI"
+            Next
+            txtGorevYeri.Properties.DataSource = yerler
+            txtGorevYeri.Properties.ValueMember = "GOREVYER"
+            txtGorevYeri.Properties.DisplayMember = "GOREVYER"
             txtplaka.Properties.DataSource = tablo2
             ' The lookup holds ARACID as its value and shows PLAKA, so EditValue is the ID and
             ' Text is the plate.

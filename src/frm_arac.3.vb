@@ -256,7 +256,7 @@ Partial Public Class frm_arac
                 txtruhsasino.Text = ""
                 txtruhserino.Text = dr("RUHSERINO").ToString.Trim
                 txtruhtescilno.Text = dr("RUHTESCILNO").ToString.Trim
-                txtruhtesciltar.Text = If(CDate(dr("SATGARANTIBAS").ToString.Trim).ToString("dd.MM.yyyy") = "01.01.1900", "", CDate(dr("SATGARANTIBAS").ToString.Trim).ToString("dd.MM.yyyy"))
+                txtruhtesciltar.Text = If(CDate(dr("RUHTESCILTAR").ToString.Trim).ToString("dd.MM.yyyy") = "01.01.1900", "", CDate(dr("RUHTESCILTAR").ToString.Trim).ToString("dd.MM.yyyy"))
                 txtruhtrafikcikis.Text = If(CDate(dr("RUHTRAFIGECIKISTAR").ToString.Trim).ToString("dd.MM.yyyy") = "01.01.1900", "", CDate(dr("RUHTRAFIGECIKISTAR").ToString.Trim).ToString("dd.MM.yyyy"))
                 txtruhuretim.SelectedItem = dr("RUHURETIM").ToString.Trim
                 txtruhveridigitar.Text = If(CDate(dr("RUHVERILDIGITAR").ToString.Trim).ToString("dd.MM.yyyy") = "01.01.1900", "", CDate(dr("RUHVERILDIGITAR").ToString.Trim).ToString("dd.MM.yyyy"))
@@ -363,7 +363,7 @@ Partial Public Class frm_arac
 
 
                 Try
-                    komut.CommandText = "select BAKHARMASRAF from " & Islemler.SirketName & "..ARAC_BAKHAR " & vbCrLf &
+                    komut.CommandText = "select BAKHARMASRAF from " & Islemler.SirketName & "..TARC_BAKHAR " & vbCrLf &
 "GROUP BY BAKHARMASRAF ORDER BY BAKHARMASRAF"
                     Dim dawx As New SqlClient.SqlDataAdapter(komut)
                     Dim dtwx As New DataTable
@@ -377,6 +377,7 @@ Partial Public Class frm_arac
                 End Try
 
                 YeniSefer()
+                SeferListele()
 
                 'RESİMLER
                 txtresim.Images.Clear()

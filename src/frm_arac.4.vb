@@ -52,8 +52,9 @@ Partial Public Class frm_arac
                 txtyakitturu.Focus()
                 Exit Sub
             End If
-            ' Only the date parts are compared, so equal start and end dates pass.
-            If CDate(txtsatgarantibaslangic.Text.Trim).Date > CDate(txtsatgarantibitis.Text.Trim).Date Then
+            ' Only the date parts are compared, so equal start and end dates pass. The dates are
+            ' compared only when both are filled, since blank warranty dates are saved as ''.
+            If txtsatgarantibaslangic.Text.Trim <> "" AndAlso txtsatgarantibitis.Text.Trim <> "" AndAlso CDate(txtsatgarantibaslangic.Text.Trim).Date > CDate(txtsatgarantibitis.Text.Trim).Date Then
                 Msg.Mesaj("Garanti Bitiş Tarihi Başlangıç Tarihinden Küçük Olamaz ...", True)
                 txtsatgarantibaslangic.Focus()
                 Exit Sub

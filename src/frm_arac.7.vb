@@ -57,10 +57,9 @@ Partial Public Class frm_arac
     Private Sub btnBakimYeni_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnBakimYeni.ItemClick
         Try
             If txtbakimid.Text <> "" Then
-                Msg.Sor(Msg.AskNew, False)
-            Else
-                yenibakim()
+                If Msg.Sor(Msg.AskNew, False) <> DialogResult.OK Then Exit Sub
             End If
+            yenibakim()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -437,10 +436,9 @@ Partial Public Class frm_arac
 
         Try
             If txtsigortaid.Text <> "" Then
-                Msg.Sor(Msg.AskNew, False)
-            Else
-                YeniSigorta()
+                If Msg.Sor(Msg.AskNew, False) <> DialogResult.OK Then Exit Sub
             End If
+            YeniSigorta()
         Catch ex As Exception
 
         End Try

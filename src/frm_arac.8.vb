@@ -297,7 +297,7 @@ Partial Public Class frm_arac
             txtGorevYeri.Properties.Items.Clear()
 
             For i = 0 To dt.Rows.Count - 1 Step 1
-                txtGorevYeri.Properties.Items.Add(dt(i)(0).ToString)
+                txtGorevYeri.Properties.Items.Add(dt.Rows(i)(0).ToString)
             Next
         Catch ex As Exception
 
@@ -430,9 +430,110 @@ Partial Public Class frm_arac
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             ' After deletion the editor returns to new-departure mode for the same vehicle.
             YeniSefer()
+            SeferListele()
             Msg.Mesaj(Msg.Deleted, False)
 
         Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills the trip grid with the loaded vehicle's trips, newest departure first.
+    ''' </summary>
+    Sub SeferListele()
+        Try
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Baglan.Open()
+            Dim Komut As New SqlCommand
+            Komut.Connection = Baglan
+            Komut.CommandText = "select * from " & ObredexCommon.Islemler.SirketName & "..TARC_SEFER WHERE ARACID=@ARACID ORDER BY SFRCIKISTAR DESC,SFRID DESC"
+            Komut.Parameters.AddWithValue("@ARACID", txtid.Text.Trim)
+            Dim Adp As New SqlDataAdapter(Komut)
+            Dim Dt As New DataTable
+            Adp.Fill(Dt)
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            GrdCntrlSfrBilgileri.DataSource = Dt
+        Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' With no trip open the departure is saved and the new trip stays open for its return. With
+    ''' a trip open the return is saved with the totals. The total time takes the date from the
+    ''' date editor and only the time of day from the time editor, so a next-day return counts.
+    ''' </summary>
+    Private Sub btnSeferKaydet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSeferKaydet.ItemClick
+        Try
+            If txtseferid.Text.Trim = "" Then
+                If txt_plaka.EditValue Is Nothing Then
+                    Msg.Mesaj("Lütfen Araç Plakası Belirtiniz ...", True) : txt_plaka.Focus() : Exit Sub
+                End If
+                If txtCikisTar.Text.Trim = "" Or txtCikisSaat.Text.Trim = "" Then
+                    Msg.Mesaj("Lütfen Seferin Çıkış Tarihini ve Saatini Belirtiniz ...", True) : txtCikisTar.Focus() : Exit Sub
+                End If
+                If txtCikisKm.Text.Trim = "" Then
+                    Msg.Mesaj("Lütfen Çıkış Km Giriniz ...", True) : txtCikisKm.Focus() : Exit Sub
+                End If
+                If txtGorevYeri.Text.Trim = "" Then
+                    Msg.Mesaj("Lütfen Görev Yerini Giriniz ...", True) : txtGorevYeri.Focus() : Exit Sub
+                End If
+                If txtGorevlendiren.EditValue Is Nothing Then
+                    Msg.Mesaj("Lütfen Görevlendireni Belirtiniz ...", True) : txtGorevlendiren.Focus() : Exit Sub
+                End If
+                If txtGorevli.EditValue Is Nothing Then
+                    Msg.Mesaj("Lütfen Görevliyi Belirtiniz ... ", True) : txtGorevli.Focus() : Exit Sub
+                End If
+            Else
+                If txtDonusTar.Text.Trim = "" Or txtDonusSaat.Text.Trim = "" Then
+                    Msg.Mesaj("Lütfen Seferin Dönüş Tarihini ve Saatini Belirtiniz ...", True) : txtDonusTar.Focus() : Exit Sub
+                End If
+                If txtDonusKm.Text.Trim = "" Then
+                    Msg.Mesaj("Lütfen Dönüş Km Giriniz ...", True) : txtDonusKm.Focus() : Exit Sub
+                End If
+            End If
+            If Msg.Sor(Msg.AskSave, False) <> DialogResult.OK Then Exit Sub
+
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Baglan.Open()
+            komut.Connection = Baglan
+            komut.Parameters.Clear()
+            If txtseferid.Text.Trim = "" Then
+                komut.CommandText = "INSERT INTO " & ObredexCommon.Islemler.SirketName & "..TARC_SEFER(ARACID,SFRCIKISTAR,SFRCIKISSAAT,SFRCIKISKM," & vbNewLine &
+                    "SFRGOREVYERI,SFRGOREVLENDIREN,SFRGOREVLI,SFRACIKLAMA,SFRDONUSTAR)" & vbNewLine &
+                    "VALUES(@ARACID,@SFRCIKISTAR,@SFRCIKISSAAT,@SFRCIKISKM,@SFRGOREVYERI,@SFRGOREVLENDIREN,@SFRGOREVLI,@SFRACIKLAMA,'')" & vbNewLine &
+                    "SELECT SCOPE_IDENTITY()"
+                komut.Parameters.AddWithValue("@ARACID", txt_plaka.EditValue.ToString)
+                komut.Parameters.AddWithValue("@SFRCIKISTAR", CDate(txtCikisTar.EditValue).ToString("yyyyMMdd"))
+                komut.Parameters.AddWithValue("@SFRCIKISSAAT", CDate(txtCikisSaat.EditValue).ToString("HH:mm"))
+                komut.Parameters.AddWithValue("@SFRCIKISKM", txtCikisKm.Text.Trim)
+                komut.Parameters.AddWithValue("@SFRGOREVYERI", txtGorevYeri.Text.Trim)
+                komut.Parameters.AddWithValue("@SFRGOREVLENDIREN", txtGorevlendiren.EditValue.ToString)
+                komut.Parameters.AddWithValue("@SFRGOREVLI", txtGorevli.EditValue.ToString)
+                komut.Parameters.AddWithValue("@SFRACIKLAMA", txtAciklama.Text.Trim)
+                txtseferid.Text = CInt(komut.ExecuteScalar).ToString
+            Else
+                Dim sure As TimeSpan = (CDate(txtDonusTar.EditValue).Date + CDate(txtDonusSaat.EditValue).TimeOfDay) -
+                                       (CDate(txtCikisTar.EditValue).Date + CDate(txtCikisSaat.EditValue).TimeOfDay)
+                txtToplamSure.Text = Fix(sure.TotalHours) & " Saat " & sure.Minutes & " Dakika"
+                komut.CommandText = "UPDATE " & ObredexCommon.Islemler.SirketName & "..TARC_SEFER SET SFRDONUSTAR=@SFRDONUSTAR,SFRDONUSSAAT=@SFRDONUSSAAT," & vbNewLine &
+                    "SFRDONUSKM=@SFRDONUSKM,SFRTPLMKM=@SFRTPLMKM,SFRTPLMSURE=@SFRTPLMSURE WHERE SFRID=@SFRID"
+                komut.Parameters.AddWithValue("@SFRDONUSTAR", CDate(txtDonusTar.EditValue).ToString("yyyyMMdd"))
+                komut.Parameters.AddWithValue("@SFRDONUSSAAT", CDate(txtDonusSaat.EditValue).ToString("HH:mm"))
+                komut.Parameters.AddWithValue("@SFRDONUSKM", txtDonusKm.Text.Trim)
+                komut.Parameters.AddWithValue("@SFRTPLMKM", txtToplamKm.Text.Trim)
+                komut.Parameters.AddWithValue("@SFRTPLMSURE", txtToplamSure.Text)
+                komut.Parameters.AddWithValue("@SFRID", txtseferid.Text.Trim)
+                komut.ExecuteNonQuery()
+            End If
+            komut.Parameters.Clear()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            SeferListele()
+            Msg.Mesaj(Msg.Saved, False)
+        Catch ex As Exception
+            komut.Parameters.Clear()
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
     End Sub

@@ -315,7 +315,7 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
     ''' <summary>
     ''' The delete-photo button stays enabled only while at least one photo is loaded.
     ''' </summary>
-    Private Sub txtlogo_ImageChanged(sender As Object, e As ImageChangedEventArgs)
+    Private Sub txtlogo_ImageChanged(sender As Object, e As ImageChangedEventArgs) Handles txtlogo.ImageChanged
         Try
             If txtlogo.Images.Count = 0 Then
                 btnFotoSil.Enabled = False
