@@ -30,6 +30,7 @@ Namespace DevExpress.XtraGrid
         Public Sub New()
             Controls.Add(grid)
             AddHandler grid.DoubleClick, Sub() OnDoubleClick(EventArgs.Empty)
+            AddHandler grid.KeyDown, Sub(sender, e) OnKeyDown(e)
             AddHandler grid.CellFormatting, AddressOf FormatCell
             AddHandler grid.CellClick, AddressOf OfferItems
             AddHandler grid.RowPostPaint, AddressOf PaintIndicator

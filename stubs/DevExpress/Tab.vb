@@ -1,6 +1,6 @@
 ' Stand-in for the DevExpress WinForms tabs (XtraTab): a tab control whose pages can be hidden
-' (PageVisible = False removes the tab) and shown again in their first order, built on
-' System.Windows.Forms.
+' (PageVisible = False removes the tab; the page stays on the form, in a hidden holder) and shown
+' again in their first order, built on System.Windows.Forms.
 Imports System.ComponentModel
 Imports DevExpress.Utils
 
@@ -11,6 +11,7 @@ Namespace DevExpress.XtraTab
         Implements ISupportInitialize
         ''' <summary>Every page added, in its first order, hidden ones included.</summary>
         Private ReadOnly allPages As New List(Of XtraTabPage)
+        Private ReadOnly holder As New Panel With {.Visible = False}
 
         Public Property SelectedTabPage As XtraTabPage
             Get
@@ -31,7 +32,7 @@ Namespace DevExpress.XtraTab
 
         Friend Sub ShowPage(page As XtraTabPage, visible As Boolean)
             If Not visible Then
-                TabPages.Remove(page)
+                Hide(page)
             ElseIf Not TabPages.Contains(page) Then
                 TabPages.Insert(allPages.TakeWhile(Function(p) p IsNot page).Count(Function(p) TabPages.Contains(p)), page)
             End If
@@ -41,8 +42,15 @@ Namespace DevExpress.XtraTab
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
             For Each page In allPages
-                If Not page.PageVisible Then TabPages.Remove(page)
+                If Not page.PageVisible Then Hide(page)
             Next
+        End Sub
+
+        Private Sub Hide(page As XtraTabPage)
+            TabPages.Remove(page)
+            If Parent Is Nothing Then Return
+            If holder.Parent Is Nothing Then Parent.Controls.Add(holder)
+            holder.Controls.Add(page)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
