@@ -11,7 +11,7 @@ Imports ObredexCommon
 <SetUpFixture>
 Public Class Ortak
 
-    Friend Shared ReadOnly Ek As String = Date.Now.ToString("HHmmss")
+    Friend Shared ReadOnly Ek As String = Date.Now.ToString("HHmmssff")
 
     <OneTimeSetUp>
     Public Sub Hazirla()
