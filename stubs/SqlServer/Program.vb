@@ -1,5 +1,6 @@
 ' Stand-in for Microsoft SQL Server: the console program that listens for SqlClient connections.
-' Usage: mono SqlServer.exe [port] [dataFolder] [schemaFolder]; defaults come from SqlServer.exe.config.
+' Usage: mono SqlServer.exe [port] [dataFolder] [schemaFolder] [--sql database "T-SQL"]; defaults come from
+' SqlServer.exe.config.
 Imports System.Configuration
 Imports System.Globalization
 Imports System.Net
@@ -19,13 +20,23 @@ Module Program
         Store.SchemaFolder = Path.GetFullPath(Path.Combine(exeDir, If(args.Length > 2, args(2), Setting("SchemaFolder", "Database"))))
         If Not Directory.Exists(Store.SchemaFolder) Then
             Console.Error.WriteLine("Schema folder not found: " & Store.SchemaFolder)
-            Console.Error.WriteLine("Usage: mono SqlServer.exe [port] [dataFolder] [schemaFolder]")
+            Console.Error.WriteLine("Usage: mono SqlServer.exe [port] [dataFolder] [schemaFolder] [--sql database ""T-SQL""]")
             Return 1
         End If
         Dim listener As New TcpListener(IPAddress.Loopback, port)
         Try
             Directory.CreateDirectory(Store.DataFolder)
             Store.Init()
+            ' ... <schemaFolder> --sql <database> "<T-SQL>" runs one batch without a client and ends, for
+            ' instance to add the rows that other modules of the larger program keep.
+            If args.Length > 5 AndAlso args(3) = "--sql" Then
+                Using c = Store.Open(args(4))
+                    For Each statement In Translator.Split(args(5))
+                        Store.Exec(c, Translator.Translate(statement, args(4), Nothing, New List(Of String)))
+                    Next
+                End Using
+                Return 0
+            End If
             listener.Start()
         Catch ex As Exception
             Console.Error.WriteLine(ex.Message)
