@@ -27,6 +27,8 @@ Partial Public Class frm_arac
                 txtsigortabaslangic.Text = If(CDate(sigortaoku.Item("BASTAR").ToString.Trim).ToString("dd.MM.yyyy") = "01.01.1900", "", CDate(sigortaoku.Item("BASTAR").ToString.Trim).ToString("dd.MM.yyyy"))
                 txtsigortabitis.Text = If(CDate(sigortaoku.Item("BITTAR").ToString.Trim).ToString("dd.MM.yyyy") = "01.01.1900", "", CDate(sigortaoku.Item("BITTAR").ToString.Trim).ToString("dd.MM.yyyy"))
                 txtsigortafirma.Text = sigortaoku.Item("FIRMA").ToString.Trim
+                ' TIP 1 is "Sigorta", anything else "Kasko", as the save stores it.
+                txtsigortatip.SelectedItem = If(sigortaoku.Item("TIP").ToString.Trim = "1", "Sigorta", "Kasko")
                 txtsigortaid.Text = sigortaoku.Item("ID").ToString.Trim
                 txtsigortapoliceno.Text = sigortaoku.Item("POLICENO").ToString.Trim
                 txtsigortaaciklama.Text = sigortaoku.Item("ACIKLAMA").ToString.Trim

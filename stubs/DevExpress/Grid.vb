@@ -98,6 +98,7 @@ Namespace DevExpress.XtraGrid
 
         ''' <summary>Makes the grid's columns from the view's visible columns.</summary>
         Friend Sub RebuildColumns()
+            grid.CurrentCell = Nothing ' Mono's Columns.Clear fails on a current cell of a bound row
             grid.Columns.Clear()
             If View Is Nothing Then Return
             Dim editable = View.IsEditable
