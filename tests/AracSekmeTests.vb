@@ -39,7 +39,9 @@ Public Class AracSekmeTests
             g.PerformCustomButtonClick()
             Assert.That(k.Mesajlar, [Is].EqualTo({"Dışa Aktarma İşlemi Tamamlandı ..." & vbCrLf & dosya}))
         End Using
-        Return File.ReadAllLines(dosya)
+        Dim metin = File.ReadAllLines(dosya)
+        File.Delete(dosya)
+        Return metin
     End Function
 
     Private Shared Sub Kapat(f As Form)
