@@ -129,6 +129,9 @@ PERILKKULKOD=@ilkkulkod, PERILKTAR=@ilktar, PERSONKULKOD=@sonkulkod, PERSONTAR=@
 PERRAPORTAR=@raportar
 WHERE PERID =@perid"
                     Cmd.ExecuteNonQuery()
+                    ' The photos are all written again below, so the ones stored before are removed.
+                    Cmd.CommandText = "DELETE FROM " & Islemler.SirketName & "..RESIMLER WHERE RESIMREFNO=@perid AND RESIMMODUL=120 AND RESIMKONU=2 AND RESIMTIP=1"
+                    Cmd.ExecuteNonQuery()
                 End If
 
                 ' Item numbers start at 1, so three photos are saved as items 1, 2 and 3. This

@@ -41,7 +41,8 @@ Friend Class Kullanici
                     If ad Is Nothing Then
                         f.Controls.OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick()
                     Else
-                        f.Controls.OfType(Of ComboBox).First().Text = ad
+                        Dim etiket = f.Controls.OfType(Of Label).First(Function(l) l.Text = "File name:")
+                        f.Controls.OfType(Of ComboBox).First(Function(c) Math.Abs(c.Top - etiket.Top) < etiket.Height).Text = ad
                         f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
                     End If
                 Case Else

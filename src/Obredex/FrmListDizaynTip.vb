@@ -115,9 +115,12 @@ Namespace Global.ObredexForms
 
                 Dim yukseklik As Single = fYazi.GetHeight(g) + 4
                 Dim degerX As Single = alan.Left + 220
+                ' Mono's printer graphics clips away text drawn in a layout rectangle, so the value
+                ' is laid out in its box unclipped; LineLimit still keeps it to the lines that fit.
+                Dim kutu As New StringFormat(StringFormatFlags.NoClip Or StringFormatFlags.LineLimit)
                 While SiradakiSatir < Satirlar.Count AndAlso y + yukseklik <= alan.Bottom
                     g.DrawString(Satirlar(SiradakiSatir)(0), fKalin, Brushes.Black, alan.Left, y)
-                    g.DrawString(": " & Satirlar(SiradakiSatir)(1), fYazi, Brushes.Black, New RectangleF(degerX, y, alan.Right - degerX, yukseklik))
+                    g.DrawString(": " & Satirlar(SiradakiSatir)(1), fYazi, Brushes.Black, New RectangleF(degerX, y, alan.Right - degerX, yukseklik), kutu)
                     y += yukseklik
                     SiradakiSatir += 1
                 End While
