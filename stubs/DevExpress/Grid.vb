@@ -98,6 +98,9 @@ Namespace DevExpress.XtraGrid
 
         ''' <summary>Makes the grid's columns from the view's visible columns.</summary>
         Friend Sub RebuildColumns()
+            ' Mono's DataGridView fails to clear its columns while a cell is current (it moves the
+            ' current cell onto rows it has already removed), so the current cell is let go first.
+            grid.CurrentCell = Nothing
             grid.Columns.Clear()
             If View Is Nothing Then Return
             Dim editable = View.IsEditable
