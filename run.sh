@@ -23,7 +23,9 @@ screen() { if [ -n "${DISPLAY:-}" ]; then "$@"; else xvfb-run -a -s "-screen 0 1
 if [ "${1:-}" = test ]; then
     dotnet build -nologo -v q tests/RenriRen.Tests.vbproj
     console=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner" -name nunit3-console.exe | head -n 1)
-    screen mono "$console" tests/bin/Debug/net48/RenriRen.Tests.dll --noresult --labels=Before
+    # In process: under Mono the console's separate agent at times closes its connection while being
+    # stopped after the run ("RemotingException: Connection closed"), losing the summary.
+    screen mono "$console" tests/bin/Debug/net48/RenriRen.Tests.dll --noresult --labels=Before --inprocess
 else
     dotnet build -nologo -v q src/RenriRen.vbproj
     screen mono src/bin/Debug/RenriRen.exe "${1:-frm_arac}"
