@@ -255,23 +255,17 @@ Public Class AracKartiTests
             Dim ilk = Ortak.Deger("SELECT MIN(ARACID) FROM TARC_BILGILERI")
             Assert.That(Yap(Sub() f.BarLargeButtonItem1.PerformClick(), DialogResult.OK), [Is].EqualTo({soru}))
             Assert.That(f.txtid.Text, [Is].EqualTo(ilk.ToString))
-            ' Uçtaki araç başka bir yerden eksik tarihlerle eklenmişse yüklemesi yarıda kalır ve önce soru gelir.
-            Assert.That(Yap(Sub() f.BarLargeButtonItem2.PerformClick()).LastOrDefault, [Is].EqualTo("Kayıt Bulunamadı ..."))
+            Assert.That(Yap(Sub() f.BarLargeButtonItem2.PerformClick()), [Is].EqualTo({"Kayıt Bulunamadı ..."}))
             Assert.That(f.txtid.Text, [Is].EqualTo(ilk.ToString))
 
             Yap(Sub() f.BarButtonItem1.PerformClick())
-            Dim enBuyuk As Integer, son = "", m As List(Of String) = Nothing
+            Dim enBuyuk As Integer
             Yap(Sub() enBuyuk = AracKaydet(f))
             Yap(Sub() f.BarLargeButtonItem1.PerformClick())
-            For deneme = 1 To 3 ' aynı anda başka testler araç ekleyebilir
-                Yap(Sub() f.BarLargeButtonItem4.PerformClick())
-                son = f.txtid.Text
-                m = Yap(Sub() f.BarLargeButtonItem3.PerformClick())
-                If f.txtid.Text = son Then Exit For
-            Next
-            Assert.That(CInt(son), [Is].GreaterThanOrEqualTo(enBuyuk))
-            Assert.That(m.LastOrDefault, [Is].EqualTo("Kayıt Bulunamadı ..."))
-            Assert.That(f.txtid.Text, [Is].EqualTo(son))
+            Yap(Sub() f.BarLargeButtonItem4.PerformClick())
+            Assert.That(f.txtid.Text, [Is].EqualTo(enBuyuk.ToString))
+            Assert.That(Yap(Sub() f.BarLargeButtonItem3.PerformClick()), [Is].EqualTo({"Kayıt Bulunamadı ..."}))
+            Assert.That(f.txtid.Text, [Is].EqualTo(enBuyuk.ToString))
         Finally
             Kapat(f)
         End Try

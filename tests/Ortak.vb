@@ -19,7 +19,9 @@ Public Class Ortak
         Calistir("INSERT INTO IK..TIK_PERSONEL(PERADI) VALUES(@ad)", "@ad", "Test Görevli " & Ek)
         Calistir("INSERT INTO IK..TIK_PERSONEL(PERADI) VALUES(@ad)", "@ad", "Test Yönetici " & Ek)
         Calistir("INSERT INTO CARKART(CARKOD,CARUNVAN) VALUES(@kod,'Test Servis')", "@kod", "T" & Ek)
-        Calistir("INSERT INTO TARC_BILGILERI(ARACCINSI,DURUMU,PLAKA,YIL) VALUES('Otomobil','Aktif',@plaka,2020)", "@plaka", "06 TEST " & Ek)
+        Calistir("INSERT INTO TARC_BILGILERI(ARACCINSI,DURUMU,PLAKA,YIL,SATALINMATAR,SATGARANTIBAS,SATGARANTIBIT,SATKMTAR,RUHILKMUAYENETAR," &
+                 "RUHTESCILTAR,RUHTRAFIGECIKISTAR,RUHVERILDIGITAR,SATMASRAF,SATFIYAT,RUHAZAMIAGIRLIK,RUHNETAGIRLIK,RUHROMORKAGIRLIK)" &
+                 "VALUES('Otomobil','Aktif',@plaka,2020,'','','','','','','','',0,0,0,0,0)", "@plaka", "06 TEST " & Ek)
         Calistir("INSERT INTO TARC_TAN_CEZAMAD(CEZA_MADDE,CEZA_ACIKLAMA) VALUES(@madde,'Hız sınırını aşmak')", "@madde", "51/" & Ek)
     End Sub
 
