@@ -16,6 +16,9 @@ Namespace Global.ObredexForms
         ''' <summary>Caption and value of each printed field.</summary>
         Dim Satirlar As New List(Of String())
         Dim SiradakiSatir As Integer = 0
+        ''' <summary>1, or 0.72 while printing under Mono, whose printer graphics counts the page's
+        ''' coordinates in points instead of hundredths of an inch.</summary>
+        Dim Olcek As Single = 1
 
         ''' <summary>Captions of the columns the cards use; other columns print under their own name.</summary>
         Shared ReadOnly Basliklar As Dictionary(Of String, String) =
@@ -35,7 +38,7 @@ Namespace Global.ObredexForms
              "PERADRES2=Adres 2|PERADRESIL=İl|PERADRESILCE=İlçe|PERTEL1=Telefon 1|PERTEL2=Telefon 2|" &
              "PEREHLSINIFI=Ehliyet Sınıfı|PEREHLNO=Ehliyet No|PERVERILDIGIYER=Ehliyet Verildiği Yer|" &
              "PERVERILISTAR=Ehliyet Veriliş Tarihi|PERKANGRUBU=Kan Grubu|PERSRC=SRC Belgesi|PERSRC2=SRC Belgesi 2|" &
-             "PERSRCNO=SRC No|PERSRCNO2=SRC No 2|PERPSIKOTEKNIK=Psikoteknik|PERPSIKOGECERLILIKTAR=Psikoteknik Geçerlilik Tarihi|" &
+             "PERSRCNO=SRC No|PERSRCNO2=SRC No 2|PERPSIKOTEKNIK=Psikoteknik|PERPSIKOGECERLILIKTAR=Psikoteknik Geçerlilik|" &
              "PERSERTIFIKANO=Sertifika No|PERISEGIRISTAR=İşe Giriş Tarihi|PERAYRILISTAR=Ayrılış Tarihi|PERNETMAAS=Net Maaş|" &
              "PERRAPORTAR=Sağlık Raporu Tarihi|PERILKKULKOD=Oluşturan|PERILKTAR=Oluşturma Tarihi|" &
              "PERSONKULKOD=Son Güncelleyen|PERSONTAR=Son Güncelleme Tarihi").Split("|"c).
@@ -102,19 +105,18 @@ Namespace Global.ObredexForms
         Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
             Dim g As Graphics = e.Graphics
             Dim alan As Rectangle = e.MarginBounds
-            Using fBaslik As New Font(FontFamily.GenericSansSerif, 14, FontStyle.Bold),
-                  fYazi As New Font(FontFamily.GenericSansSerif, 10),
-                  fKalin As New Font(FontFamily.GenericSansSerif, 10, FontStyle.Bold)
+            g.ScaleTransform(Olcek, Olcek)
+            Using fBaslik As New Font(FontFamily.GenericSansSerif, 14 / Olcek, FontStyle.Bold),
+                  fYazi As New Font(FontFamily.GenericSansSerif, 10 / Olcek),
+                  fKalin As New Font(FontFamily.GenericSansSerif, 10 / Olcek, FontStyle.Bold)
                 Dim y As Single = alan.Top
                 g.DrawString(Baslik, fBaslik, Brushes.Black, alan.Left, y)
                 g.DrawString(Now.ToString("dd.MM.yyyy HH:mm"), fYazi, Brushes.Black, alan.Right - 120, y + 4)
-                y += fBaslik.GetHeight(g) + 6
-                g.DrawLine(Pens.Black, alan.Left, y, alan.Right, y)
-                y += 10
+                y += fBaslik.GetHeight(g) + 16
                 If Satirlar.Count = 0 Then g.DrawString("Kayıt Bulunamadı ...", fYazi, Brushes.Black, alan.Left, y)
 
                 Dim yukseklik As Single = fYazi.GetHeight(g) + 4
-                Dim degerX As Single = alan.Left + 220
+                Dim degerX As Single = alan.Left + 260
                 ' Mono's printer graphics clips away text drawn in a layout rectangle, so the value
                 ' is laid out in its box unclipped; LineLimit still keeps it to the lines that fit.
                 Dim kutu As New StringFormat(StringFormatFlags.NoClip Or StringFormatFlags.LineLimit)
@@ -134,11 +136,13 @@ Namespace Global.ObredexForms
             Dim onizleme As PrintController = PrintDocument1.PrintController
             Try
                 PrintDocument1.PrintController = New StandardPrintController
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then Olcek = 0.72F
                 PrintDocument1.Print()
             Catch ex As Exception
                 Msg.Hata(ex)
             Finally
                 PrintDocument1.PrintController = onizleme
+                Olcek = 1
             End Try
         End Sub
 
