@@ -432,41 +432,8 @@ Public Class AracKartiTests
     End Sub
 
     <Test>
-    Public Sub Kapanis_DegisiklikteSorar_IptalAcikTutar_KapatDugmesi()
+    Public Sub Kapanis_DegisiklikteSorar_KapatDugmesi_DurumRengi_SatirNumaralari()
         Dim f = KartAc(), g = KartAc()
-        Try
-            f.txtmarka.Text = "Opel"
-            Assert.That(Yap(Sub() f.Close(), DialogResult.Cancel), [Is].EqualTo({Msg.AskCloseSave}))
-            Assert.That(f.IsDisposed, [Is].False)
-            Assert.That(Yap(Sub() f.BarButtonItem21.PerformClick(), DialogResult.OK), [Is].EqualTo({Msg.AskCloseSave}))
-            Assert.That(f.IsDisposed, [Is].True)
-            Assert.That(Yap(Sub() g.BarButtonItem21.PerformClick()), [Is].Empty, "değişiklik yokken sormaz")
-            Assert.That(g.IsDisposed, [Is].True)
-        Finally
-            Kapat(g)
-            Kapat(f)
-        End Try
-    End Sub
-
-    <Test>
-    Public Sub DurumRengi_DurumaGore()
-        Dim f = KartAc()
-        Try
-            Dim kutu = f.txtdurum.Controls.OfType(Of ComboBox)().First()
-            Dim renk As New Dictionary(Of String, Color) From {{"Aktif", DXSkinColors.ForeColors.Information},
-                {"Satıldı", DXSkinColors.FillColors.Danger}, {"Serviste", DXSkinColors.FillColors.Warning}, {"Hurda", DXSkinColors.FillColors.Danger}}
-            For Each d In renk
-                f.txtdurum.SelectedItem = d.Key
-                Assert.That({f.txtdurum.Properties.Appearance.BackColor, kutu.BackColor, kutu.ForeColor}, [Is].EqualTo({d.Value, d.Value, Color.White}), d.Key)
-            Next
-        Finally
-            Kapat(f)
-        End Try
-    End Sub
-
-    <Test>
-    Public Sub SatirNumaralari_1den_Baslar()
-        Dim f = KartAc()
         Try
             Dim id As Integer
             Yap(Sub() id = AracKaydet(f))
@@ -488,7 +455,23 @@ Public Class AracKartiTests
             RemoveHandler f.GridView2.CustomDrawRowIndicator, oku
             Assert.That(izgara.RowHeadersVisible, [Is].True)
             Assert.That(yazilan.OrderBy(Function(x) x.Key).Select(Function(x) x.Value), [Is].EqualTo({"1", "2", "3"}))
+
+            Dim kutu = f.txtdurum.Controls.OfType(Of ComboBox)().First()
+            Dim renk As New Dictionary(Of String, Color) From {{"Aktif", DXSkinColors.ForeColors.Information},
+                {"Satıldı", DXSkinColors.FillColors.Danger}, {"Serviste", DXSkinColors.FillColors.Warning}, {"Hurda", DXSkinColors.FillColors.Danger}}
+            For Each d In renk
+                f.txtdurum.SelectedItem = d.Key
+                Assert.That({f.txtdurum.Properties.Appearance.BackColor, kutu.BackColor, kutu.ForeColor}, [Is].EqualTo({d.Value, d.Value, Color.White}), d.Key)
+            Next
+
+            Assert.That(Yap(Sub() f.Close(), DialogResult.Cancel), [Is].EqualTo({Msg.AskCloseSave}))
+            Assert.That(f.IsDisposed, [Is].False)
+            Assert.That(Yap(Sub() f.BarButtonItem21.PerformClick(), DialogResult.OK), [Is].EqualTo({Msg.AskCloseSave}))
+            Assert.That(f.IsDisposed, [Is].True)
+            Assert.That(Yap(Sub() g.BarButtonItem21.PerformClick()), [Is].Empty, "değişiklik yokken sormaz")
+            Assert.That(g.IsDisposed, [Is].True)
         Finally
+            Kapat(g)
             Kapat(f)
         End Try
     End Sub
