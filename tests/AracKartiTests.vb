@@ -100,7 +100,7 @@ Public Class AracKartiTests
         Return yol
     End Function
 
-    Private Shared Function KucukPng(klasor As String, ad As String, boyut As Integer) As String
+    Friend Shared Function KucukPng(klasor As String, ad As String, boyut As Integer) As String
         Dim yol = Path.Combine(klasor, ad)
         File.WriteAllBytes(yol, PngBaytlari(boyut))
         Return yol

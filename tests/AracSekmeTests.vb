@@ -44,12 +44,6 @@ Public Class AracSekmeTests
         Return metin
     End Function
 
-    Private Shared Sub Kapat(f As Form)
-        Using New Kullanici()
-            f.Close()
-        End Using
-    End Sub
-
     Private Shared Sub Sigorta(f As frm_arac, baslangic As String, police As String, tutar As String)
         f.txtsigortatip.SelectedItem = "Kasko"
         f.txtsigortabaslangic.Text = baslangic
@@ -295,7 +289,7 @@ Public Class AracSekmeTests
         Assert.That(csv.Length = 2 AndAlso csv(1).Contains("T" & Ortak.Ek) AndAlso csv(1).Contains("1600"), [Is].True, String.Join("|", csv))
         Dim g = Kart()
         Assert.That(g.secbakimmastip.Items, [Has].Member(masraf))
-        Kapat(g)
+        AracKartiTests.Kapat(g)
         Using k As New Kullanici()
             f.GridControl7.RaiseDoubleClick()
             f.btnBakimSil.PerformClick()

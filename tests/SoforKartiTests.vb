@@ -47,14 +47,6 @@ Public Class SoforKartiTests
         Return Ortak.Deger("SELECT COUNT(*) FROM SIRKET..RESIMLER WHERE RESIMREFNO=@id AND RESIMMODUL=120 AND RESIMKONU=2", "@id", id)
     End Function
 
-    Private Shared Function ResimDosyasi() As String
-        Dim yol = Path.Combine(Path.GetTempPath(), "sofor_" & Ortak.Ek & ".png")
-        Using b As New Bitmap(6, 4)
-            b.Save(yol, Imaging.ImageFormat.Png)
-        End Using
-        Return yol
-    End Function
-
     <Test>
     Public Sub Yeni_DegisiklikVarkenSorar_TamamTemizler()
         Using k As New Kullanici(DialogResult.Cancel, DialogResult.OK)
@@ -211,7 +203,7 @@ Public Class SoforKartiTests
 
     <Test>
     Public Sub Fotograflar_EkleSilSorar_SilSayiyaGore_CiftTiklamaGosterir()
-        Dim dosya = ResimDosyasi()
+        Dim dosya = AracKartiTests.KucukPng(Path.GetTempPath(), "sofor_" & Ortak.Ek & ".png", 6)
         Dim gorulen As List(Of Image) = Nothing
         Dim goster As Action(Of Form) = Sub(d)
                                             gorulen = CType(d, frm_ImageView).imageSlider1.Images.ToList()
@@ -224,7 +216,7 @@ Public Class SoforKartiTests
             Assert.That(f.btnFotoSil.Enabled, [Is].True)
             f.btnFotoEkle.PerformClick()
             Assert.That(f.txtlogo.Images.Count, [Is].EqualTo(2))
-            Assert.That(f.txtlogo.Images(1).Size, [Is].EqualTo(New Size(6, 4)))
+            Assert.That(f.txtlogo.Images(1).Size, [Is].EqualTo(New Size(6, 6)))
             f.btnFotoSil.PerformClick()
             Assert.That(f.txtlogo.Images.Count, [Is].EqualTo(2))
             f.btnFotoSil.PerformClick()
