@@ -610,6 +610,7 @@ Partial Class FrmSefer
         'GridColumn3
         '
         Me.GridColumn3.Caption = "Araç Plakası"
+        Me.GridColumn3.FieldName = "ARACPLAKA"
         Me.GridColumn3.Name = "GridColumn3"
         Me.GridColumn3.Visible = True
         Me.GridColumn3.VisibleIndex = 0
@@ -618,6 +619,7 @@ Partial Class FrmSefer
         '
         Me.GridColumn1.Caption = "Çıkış Tarih  / Saat"
         Me.GridColumn1.ColumnEdit = Me.RepositoryItemDateEdit1
+        Me.GridColumn1.FieldName = "CIKISTAR"
         Me.GridColumn1.Name = "GridColumn1"
         Me.GridColumn1.Visible = True
         Me.GridColumn1.VisibleIndex = 1
@@ -632,6 +634,7 @@ Partial Class FrmSefer
         'GridColumn2
         '
         Me.GridColumn2.Caption = "Dönüş Tarih  / Saat"
+        Me.GridColumn2.FieldName = "DONUSTAR"
         Me.GridColumn2.Name = "GridColumn2"
         Me.GridColumn2.Visible = True
         Me.GridColumn2.VisibleIndex = 2
@@ -639,6 +642,7 @@ Partial Class FrmSefer
         'GridColumn4
         '
         Me.GridColumn4.Caption = "Sefer Çıkış Km"
+        Me.GridColumn4.FieldName = "CIKISKM"
         Me.GridColumn4.Name = "GridColumn4"
         Me.GridColumn4.Visible = True
         Me.GridColumn4.VisibleIndex = 4
@@ -646,6 +650,7 @@ Partial Class FrmSefer
         'GridColumn5
         '
         Me.GridColumn5.Caption = "Sefer Dönüş Km"
+        Me.GridColumn5.FieldName = "DONUSKM"
         Me.GridColumn5.Name = "GridColumn5"
         Me.GridColumn5.Visible = True
         Me.GridColumn5.VisibleIndex = 5
@@ -653,6 +658,7 @@ Partial Class FrmSefer
         'GridColumn6
         '
         Me.GridColumn6.Caption = "Toplam Süre"
+        Me.GridColumn6.FieldName = "TOPLAMSURE"
         Me.GridColumn6.Name = "GridColumn6"
         Me.GridColumn6.Visible = True
         Me.GridColumn6.VisibleIndex = 3
@@ -660,6 +666,7 @@ Partial Class FrmSefer
         'GridColumn7
         '
         Me.GridColumn7.Caption = "Toplam Km"
+        Me.GridColumn7.FieldName = "TOPLAMKM"
         Me.GridColumn7.Name = "GridColumn7"
         Me.GridColumn7.Visible = True
         Me.GridColumn7.VisibleIndex = 6
@@ -667,6 +674,7 @@ Partial Class FrmSefer
         'GridColumn8
         '
         Me.GridColumn8.Caption = "Görev Yeri"
+        Me.GridColumn8.FieldName = "GOREVYER"
         Me.GridColumn8.Name = "GridColumn8"
         Me.GridColumn8.Visible = True
         Me.GridColumn8.VisibleIndex = 7
@@ -674,6 +682,7 @@ Partial Class FrmSefer
         'GridColumn9
         '
         Me.GridColumn9.Caption = "Görevlendiren"
+        Me.GridColumn9.FieldName = "GOREVLENDIREN"
         Me.GridColumn9.Name = "GridColumn9"
         Me.GridColumn9.Visible = True
         Me.GridColumn9.VisibleIndex = 8
@@ -681,6 +690,7 @@ Partial Class FrmSefer
         'GridColumn10
         '
         Me.GridColumn10.Caption = "Görevli"
+        Me.GridColumn10.FieldName = "GOREVLI"
         Me.GridColumn10.Name = "GridColumn10"
         Me.GridColumn10.Visible = True
         Me.GridColumn10.VisibleIndex = 9
@@ -688,6 +698,7 @@ Partial Class FrmSefer
         'GridColumn11
         '
         Me.GridColumn11.Caption = "Açıklama"
+        Me.GridColumn11.FieldName = "ACIKLAMA"
         Me.GridColumn11.Name = "GridColumn11"
         Me.GridColumn11.Visible = True
         Me.GridColumn11.VisibleIndex = 10

@@ -30,12 +30,14 @@ Public Class FrmSefer
             Dim tablo2 As New DataTable
             adp.Fill(tablo2)
             ' Both staff lookups list the HR database's staff; the destination lookup lists the
-            ' destinations of earlier trips.
+            ' destinations of earlier trips, from this form (GOREVYER) and from the vehicle card's
+            ' trip tab (SFRGOREVYERI), each once.
             Dim personel As New DataTable
             Cmd.CommandText = "Select PERID,PERADI From " & IKName & "..TIK_PERSONEL WITH(NOLOCK)"
             adp.Fill(personel)
             Dim yerler As New DataTable
-            Cmd.CommandText = "select GOREVYER FROM " & SirketName & "..TARC_SEFER group by GOREVYER"
+            Cmd.CommandText = "select GOREVYER FROM " & SirketName & "..TARC_SEFER WHERE GOREVYER<>''" & vbCrLf &
+                "UNION select SFRGOREVYERI FROM " & SirketName & "..TARC_SEFER WHERE SFRGOREVYERI<>''"
             adp.Fill(yerler)
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             For Each secim As DevExpress.XtraEditors.LookUpEdit In {txtGorevlendiren, txtGorevli}
@@ -94,7 +96,10 @@ Public Class FrmSefer
         End Try
     End Sub
 
-    Private Sub btnKaydet_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKaydet.ItemClick
+    ''' <summary>
+    ''' "Kaydet Yeni" and "Kaydet & Yeni" save as "Kaydet" does, then clear the form for a new trip.
+    ''' </summary>
+    Private Sub btnKaydet_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKaydet.ItemClick, BarButtonItem2.ItemClick, btnKaydetYeni.ItemClick
         Try
             If txtplaka.EditValue Is Nothing Then
                 Msg.Mesaj("Lütfen Araç Plakası Belirtiniz ...", True)
@@ -149,6 +154,10 @@ Public Class FrmSefer
             If txtAciklama.Text = "" Then
                 Msg.Mesaj("Lütfen Açıklama Giriniz ...", True)
             End If
+            ' The total time runs from the departure to the return date and time, e.g. 08:00 to 17:30
+            ' on the same day is "9 Saat 30 Dakika".
+            Dim sure As TimeSpan = CDate(txtDonusTar.EditValue) - CDate(txtCikisTar.EditValue)
+            txtToplamSure.Text = Fix(sure.TotalHours) & " Saat " & sure.Minutes & " Dakika"
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Dim Cmd As New SqlClient.SqlCommand
@@ -178,6 +187,8 @@ Public Class FrmSefer
                 Cmd.Parameters.AddWithValue("@GOREVLI", Me.txtGorevli.Text.Trim)
                 Cmd.Parameters.AddWithValue("@ACIKLAMA", Me.txtAciklama.Text.Trim)
                 Cmd.ExecuteNonQuery()
+                SeferListele()
+                If e.Item.Name <> btnKaydet.Name Then YeniSefer()
             End If
         Catch ex As Exception
             Msg.Hata(ex)
@@ -185,7 +196,40 @@ Public Class FrmSefer
     End Sub
 
     Private Sub FrmSefer_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        SeferListele()
+    End Sub
 
+    ''' <summary>
+    ''' Fills the trip list with the trips saved on this form (those with a plate), newest
+    ''' departure first.
+    ''' </summary>
+    Sub SeferListele()
+        Try
+            Dim Cmd As New SqlClient.SqlCommand("SELECT * FROM " & SirketName & "..TARC_SEFER WITH(NOLOCK) WHERE ARACPLAKA<>'' ORDER BY CIKISTAR DESC", Baglan)
+            ObredexCommon.Obredex.Data.DataFill.View(Cmd, GrdCntrlSeferBilgileri)
+        Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Total km is the return reading minus the departure reading, as either is typed. Blank or
+    ''' non-numeric text makes CInt throw, and the previous total stays.
+    ''' </summary>
+    Private Sub txtDonusKm_TextChanged(sender As Object, e As EventArgs) Handles txtCikisKm.TextChanged, txtDonusKm.TextChanged
+        Try
+            txtToplamKm.Text = CInt(txtDonusKm.Text) - CInt(txtCikisKm.Text)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub GroupControl1_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles GroupControl1.CustomButtonClick
+        Try
+            Dim frm As New ObredexForms.FrmExport(GrdViewSeferBilgileri, GroupControl1.Text)
+            frm.ShowDialog()
+        Catch ex As Exception
+            Msg.Hata(ex)
+        End Try
     End Sub
 
 End Class

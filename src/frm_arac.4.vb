@@ -9,7 +9,8 @@ Partial Public Class frm_arac
 
 
     ''' <summary>
-    ''' Both save buttons run this same handler, and the sender is not checked.
+    ''' Both save buttons run this handler; after a save "Kaydet & Yeni" (btnKaydetYeni) clears the
+    ''' card for a new vehicle, and "Kaydet" keeps the saved vehicle loaded.
     ''' </summary>
     Private Sub btnKaydet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKaydet.ItemClick, btnKaydetYeni.ItemClick
         Try
@@ -157,6 +158,7 @@ Partial Public Class frm_arac
                 ' Exit Sub skips Msg.Saved at the end, so only the update path reaches that
                 ' message.
                 eski_arac(vArac)
+                If e.Item.Name = btnKaydetYeni.Name Then yeni_arac()
                 Exit Sub
 
             Else
@@ -226,6 +228,7 @@ Partial Public Class frm_arac
 
                 ' Reloads the saved vehicle by its id after the connection has been closed.
                 eski_arac(CInt(txtid.Text.Trim))
+                If e.Item.Name = btnKaydetYeni.Name Then yeni_arac()
             End If
 
             Msg.Mesaj(Msg.Saved, False)

@@ -9,14 +9,21 @@ Public Class frm_arac_kayitbil
     Dim Baglan As New SqlClient.SqlConnection(Islemler.Command.Connection.ConnectionString)
     Dim Msg As New ObredexCommon.Obredex.Editors.Messages(Islemler.ApplicationName)
 
-    Public Sub New(ByVal id As Integer)
+    ''' <summary>The module tells whose record it is: a vehicle (TARC_ARACLOG) or a driver (TARC_SOFOR).</summary>
+    Public Sub New(ByVal id As Integer, Optional ByVal modul As ObredexCommon.Obredex.Enums.Design.Moduller = ObredexCommon.Obredex.Enums.Design.Moduller.TaşıtKayıt)
         InitializeComponent()
         Try
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Dim Cmd As New SqlCommand
             Cmd.Connection = Baglan
-            Cmd.CommandText = "SELECT ARACLOGKONU,ARACLOGKULKOD,ARACLOGKULADI,ARACLOGTAR FROM " & Islemler.SirketName & "..TARC_ARACLOG WITH(NOLOCK) WHERE ARACLOGARACID=@id ORDER BY ARACLOGTAR DESC, ARACLOGID DESC"
+            If modul = ObredexCommon.Obredex.Enums.Design.Moduller.SOFOR_KARTI Then
+                ' A driver keeps only its last save and its creation, by user code, in its own row.
+                Cmd.CommandText = "SELECT 2 AS ARACLOGKONU,PERSONKULKOD AS ARACLOGKULKOD,'' AS ARACLOGKULADI,PERSONTAR AS ARACLOGTAR FROM " & Islemler.SirketName & "..TARC_SOFOR WITH(NOLOCK) WHERE PERID=@id" & vbCrLf &
+                    "UNION ALL SELECT 1,PERILKKULKOD,'',PERILKTAR FROM " & Islemler.SirketName & "..TARC_SOFOR WITH(NOLOCK) WHERE PERID=@id"
+            Else
+                Cmd.CommandText = "SELECT ARACLOGKONU,ARACLOGKULKOD,ARACLOGKULADI,ARACLOGTAR FROM " & Islemler.SirketName & "..TARC_ARACLOG WITH(NOLOCK) WHERE ARACLOGARACID=@id ORDER BY ARACLOGTAR DESC, ARACLOGID DESC"
+            End If
             Cmd.Parameters.AddWithValue("@id", id)
             Dim ham As New DataTable
             Dim da As New SqlDataAdapter(Cmd)

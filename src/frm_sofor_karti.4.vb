@@ -51,7 +51,7 @@ Partial Public Class frm_sofor_karti
         Try
             ' This button is not tied to the id field, so an empty or non-numeric id makes CInt
             ' throw, which the Catch reports through Msg.Hata.
-            Dim ds As Form = New frm_arac_kayitbil(CInt(txtid.Text.Trim))
+            Dim ds As Form = New frm_arac_kayitbil(CInt(txtid.Text.Trim), Enums.Design.Moduller.SOFOR_KARTI)
             ds.ShowDialog()
 
         Catch ex As Exception

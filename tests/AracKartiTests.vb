@@ -160,7 +160,18 @@ Public Class AracKartiTests
             Assert.That(Ortak.Deger("SELECT COUNT(*) FROM SIRKET..TARC_ARACLOG WHERE ARACLOGARACID=@id AND ARACLOGKONU=2", "@id", id), [Is].EqualTo(1))
             Assert.That(Ortak.Deger("SELECT COUNT(*) FROM SIRKET..RESIMLER WHERE RESIMREFNO=@id AND RESIMKONU=1", "@id", id), [Is].EqualTo(1))
             Assert.That(f.txtresim.Images.Count, [Is].EqualTo(1))
-            Assert.That(k.Mesajlar, [Is].EqualTo({"Kaydetmek İstediğinizden Emin Misiniz ?", "Kaydetmek İstediğinizden Emin Misiniz ?", "Kayıt İşlemi Tamamlandı ..."}))
+            ' Kaydet & Yeni: yüklü araç güncellenir, yeni araç eklenir; ikisinde de kart yeni araca boşalır.
+            f.txtmarka.Text = "Opel"
+            f.btnKaydetYeni.PerformClick()
+            Assert.That(AracAlani(id, "MARKA"), [Is].EqualTo("Opel"))
+            Assert.That(f.txtid.Text & f.txtplaka.Text & f.txtmarka.Text, [Is].Empty)
+            Dim ikinci = YeniPlaka()
+            Doldur(f, "Otomobil", "Aktif", ikinci, "2020", "Dizel")
+            f.btnKaydetYeni.PerformClick()
+            Assert.That(Ortak.Deger("SELECT ARACLOGKONU FROM SIRKET..TARC_ARACLOG JOIN SIRKET..TARC_BILGILERI ON ARACID=ARACLOGARACID WHERE PLAKA=@p", "@p", ikinci), [Is].EqualTo(1))
+            Assert.That(f.txtid.Text & f.txtplaka.Text, [Is].Empty)
+            Assert.That(k.Mesajlar, [Is].EqualTo({"Kaydetmek İstediğinizden Emin Misiniz ?", "Kaydetmek İstediğinizden Emin Misiniz ?", "Kayıt İşlemi Tamamlandı ...",
+                                                  "Kaydetmek İstediğinizden Emin Misiniz ?", "Kayıt İşlemi Tamamlandı ...", "Kaydetmek İstediğinizden Emin Misiniz ?"}))
             f.Close()
         End Using
     End Sub

@@ -28,7 +28,7 @@ Public Class AracSekmeTests
     End Function
 
     ''' <summary>Grubun "Dışa Ver" düğmesine basar, FrmExport'ta dosya adını yazıp aktarır; CSV satırlarını döner.</summary>
-    Private Shared Function DisaVer(g As DevExpress.XtraEditors.GroupControl) As String()
+    Friend Shared Function DisaVer(g As DevExpress.XtraEditors.GroupControl) As String()
         Dim dosya = Path.Combine(Path.GetTempPath(), g.Name & "_" & Ortak.Ek & ".csv")
         File.Delete(dosya)
         Using k As New Kullanici(New Action(Of Form)(Sub(x)

@@ -18,44 +18,73 @@ Public Class SeferTests
         Return Ortak.Tablo("SELECT * FROM SIRKET..TARC_SEFER WHERE ARACPLAKA=@p", "@p", plaka)
     End Function
 
+    ''' <summary>Bir seferin alanlarını doldurur (toplamları form hesaplar).</summary>
+    Private Shared Sub Doldur(f As FrmSefer, plaka As String, cikis As String, donus As String, cikisKm As String, donusKm As String, yer As String, aciklama As String)
+        f.txtplaka.Text = plaka
+        f.txtCikisTar.Text = cikis : f.txtDonusTar.Text = donus
+        f.txtCikisKm.Text = cikisKm : f.txtDonusKm.Text = donusKm
+        f.txtGorevYeri.Text = yer
+        f.txtGorevlendiren.Text = Yonetici
+        f.txtGorevli.Text = Gorevli
+        f.txtAciklama.Text = aciklama
+    End Sub
+
+    ''' <summary>Listedeki verilen plakaların satırları, listedeki sırayla: plaka, toplam km, süre, görev yeri.</summary>
+    Private Shared Function Liste(f As FrmSefer, ParamArray plakalar() As String) As String()
+        Return CType(f.GrdCntrlSeferBilgileri.DataSource, DataTable).Rows.Cast(Of DataRow).Where(Function(r) plakalar.Contains(r("ARACPLAKA").ToString)).
+            Select(Function(r) String.Join(" ", r("ARACPLAKA"), r("TOPLAMKM"), r("TOPLAMSURE"), r("GOREVYER"))).ToArray()
+    End Function
+
     <Test>
-    Public Sub Acilis_Listeler_Kaydet_YeniSorar_Kapat()
+    Public Sub Acilis_Listeler_Kaydet_KaydetYeni_SeferListesi_DisaVer_YeniSorar_Kapat()
         Dim plaka = Arac("Aktif"), servis = Arac("Serviste"), satildi = Arac("Satıldı")
-        Dim yer = "Ankara " & Ortak.Ek
+        Dim yer = "Ankara " & Ortak.Ek, yer2 = "İzmir " & Ortak.Ek
+        ' Görev yerleri: bu formun seferlerinden (GOREVYER) ve araç kartının seferlerinden (SFRGOREVYERI).
         Ortak.Calistir("INSERT INTO TARC_SEFER(ARACPLAKA,GOREVYER) VALUES('-',@y)", "@y", yer)
+        Ortak.Calistir("INSERT INTO TARC_SEFER(ARACID,SFRGOREVYERI) VALUES(0,@y),(0,@z),(0,'')", "@y", yer, "@z", yer2)
+        Dim f As FrmSefer = Nothing
         Using k As New Kullanici(DialogResult.Cancel, DialogResult.OK)
-            Dim f As New FrmSefer : f.Show()
+            f = New FrmSefer : f.Show()
             Dim plakalar = CType(f.txtplaka.Properties.DataSource, DataTable)
             Assert.That(plakalar.Select("PLAKA IN ('" & plaka & "','" & servis & "','" & satildi & "')").Length, [Is].EqualTo(2))
             Assert.That(plakalar.Select("PLAKA='" & satildi & "'"), [Is].Empty)
             For Each secim In {f.txtGorevli, f.txtGorevlendiren}
                 Assert.That(CType(secim.Properties.DataSource, DataTable).Select("PERADI='" & Gorevli & "'").Length, [Is].EqualTo(1))
             Next
-            Assert.That(CType(f.txtGorevYeri.Properties.DataSource, DataTable).Select("GOREVYER='" & yer & "'").Length, [Is].EqualTo(1))
-            f.txtplaka.Text = servis
-            f.txtCikisTar.Text = "05.01.2024"
-            f.txtDonusTar.Text = "07.01.2024"
-            f.txtCikisKm.Text = "100" : f.txtDonusKm.Text = "250" : f.txtToplamKm.Text = "150" : f.txtToplamSure.Text = "2 gün"
-            f.txtGorevYeri.Text = yer
-            f.txtGorevlendiren.Text = Yonetici
-            f.txtGorevli.Text = Gorevli
-            f.txtAciklama.Text = "Birinci"
+            Dim yerler = CType(f.txtGorevYeri.Properties.DataSource, DataTable)
+            Assert.That(yerler.Select("GOREVYER IN ('" & yer & "','" & yer2 & "')").Length, [Is].EqualTo(2))
+            Assert.That(yerler.Select("GOREVYER IS NULL OR GOREVYER=''"), [Is].Empty)
+            Doldur(f, servis, "10.12.2026 08:00", "10.12.2026 17:30", "10000", "10250", yer, "Birinci")
+            Assert.That(f.txtToplamKm.Text, [Is].EqualTo("250"))
             f.btnKaydet.PerformClick()
-            f.txtAciklama.Text = "İkinci"
-            f.btnKaydet.PerformClick()
-            Dim r = Seferler(servis).Rows.Cast(Of DataRow).Single()
-            Assert.That({r("CIKISTAR"), r("DONUSTAR")}, [Is].EqualTo({New Date(2024, 1, 5), New Date(2024, 1, 7)}))
-            Assert.That({r("CIKISKM"), r("DONUSKM"), r("TOPLAMKM"), r("TOPLAMSURE")}, [Is].EqualTo({100, 250, 150, "2 gün"}))
-            Assert.That({r("GOREVYER"), r("GOREVLENDIREN"), r("GOREVLI"), r("ACIKLAMA")}, [Is].EqualTo({yer, Yonetici, Gorevli, "İkinci"}))
+            Assert.That(Liste(f, servis), [Is].EqualTo({servis & " 250 9 Saat 30 Dakika " & yer}))
             f.btnYeni.PerformClick()
             Assert.That(f.txtplaka.Text, [Is].EqualTo(servis))
+            f.txtAciklama.Text = "İkinci"
+            f.BarButtonItem2.PerformClick()
+            Assert.That(f.txtplaka.Text & f.txtCikisTar.Text & f.txtCikisKm.Text & f.txtToplamKm.Text & f.txtToplamSure.Text & f.txtGorevli.Text & f.txtAciklama.Text, [Is].Empty)
+            Dim r = Seferler(servis).Rows.Cast(Of DataRow).Single()
+            Assert.That({r("CIKISTAR"), r("DONUSTAR")}, [Is].EqualTo({New Date(2026, 12, 10, 8, 0, 0), New Date(2026, 12, 10, 17, 30, 0)}))
+            Assert.That({r("CIKISKM"), r("DONUSKM"), r("TOPLAMKM"), r("TOPLAMSURE")}, [Is].EqualTo({10000, 10250, 250, "9 Saat 30 Dakika"}))
+            Assert.That({r("GOREVYER"), r("GOREVLENDIREN"), r("GOREVLI"), r("ACIKLAMA")}, [Is].EqualTo({yer, Yonetici, Gorevli, "İkinci"}))
+            Doldur(f, plaka, "11.12.2026 22:00", "12.12.2026 00:15", "500", "520", yer2, "Üçüncü")
+            f.btnKaydetYeni.PerformClick()
+            Assert.That(f.txtplaka.Text & f.txtAciklama.Text, [Is].Empty)
+            f.txtAciklama.Text = "Dördüncü"
             f.btnYeni.PerformClick()
-            Assert.That(f.txtplaka.Text & f.txtCikisTar.Text & f.txtCikisKm.Text & f.txtGorevli.Text & f.txtAciklama.Text, [Is].Empty)
-            f.btn_kapat.PerformClick()
-            Assert.That(f.IsDisposed, [Is].True)
+            Assert.That(f.txtAciklama.Text, [Is].Empty)
             Assert.That(k.Mesajlar.Distinct(), [Is].EqualTo({"Ekrandaki Bilgi Kaydedilmemiş" & vbCrLf & "Yinede Yeni Kayıt Açmak İstediğinizden Emin Misiniz ?"}))
             Assert.That(k.Mesajlar.Count, [Is].EqualTo(2))
         End Using
+        ' Liste açılışta dolar, en yeni çıkış önce; Dışa Ver listeyi dosyaya yazar.
+        Dim g As New FrmSefer : g.Show()
+        Dim beklenen = {plaka & " 20 2 Saat 15 Dakika " & yer2, servis & " 250 9 Saat 30 Dakika " & yer}
+        Assert.That(Liste(g, plaka, servis), [Is].EqualTo(beklenen))
+        g.Close()
+        Dim csv = AracSekmeTests.DisaVer(f.GroupControl1)
+        Assert.That(csv.Count(Function(l) l.Contains(plaka) Or l.Contains(servis)), [Is].EqualTo(2))
+        f.btn_kapat.PerformClick()
+        Assert.That(f.IsDisposed, [Is].True)
     End Sub
 
     <Test>

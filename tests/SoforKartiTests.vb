@@ -189,14 +189,23 @@ Public Class SoforKartiTests
     End Sub
 
     <Test>
-    Public Sub KayitBilgisi_BosIdHataVerir_IdIleFormuAcar()
-        Using k As New Kullanici()
+    Public Sub KayitBilgisi_BosIdHataVerir_SoforunKendiKaydiniGosterir()
+        Dim satirlar As DataTable = Nothing
+        Using k As New Kullanici(New Action(Of Form)(Sub(frm)
+                                                         satirlar = CType(DirectCast(frm, frm_arac_kayitbil).GridControl1.DataSource, DataTable)
+                                                         frm.Close()
+                                                     End Sub))
             Dim f = KartAc()
             f.btnKayitBilgisi.PerformClick()
             Assert.That(k.Mesajlar.Single(), Does.Contain("Integer"))
-            SoforKaydet(f)
+            Dim id = SoforKaydet(f)
+            Ortak.Calistir("UPDATE TARC_SOFOR SET PERILKKULKOD='İLK',PERILKTAR='20240105 09:15:00' WHERE PERID=@id", "@id", id)
             f.btnKayitBilgisi.PerformClick()
-            Assert.That(k.Mesajlar.Skip(1), [Is].EqualTo({Kaydet, Kaydedildi, "frm_arac_kayitbil"}))
+            Assert.That(k.Mesajlar.Skip(1), [Is].EqualTo({Kaydet, Kaydedildi}))
+            Assert.That(satirlar.Rows.Count, [Is].EqualTo(2))
+            Assert.That(satirlar.Rows(0).ItemArray.Take(3), [Is].EqualTo({"Güncelleme", ObredexCommon.Islemler.KulKod, ""}))
+            Assert.That(CStr(satirlar.Rows(0)(3)), Does.StartWith(Date.Today.ToString("dd.MM.yyyy ")))
+            Assert.That(satirlar.Rows(1).ItemArray, [Is].EqualTo({"Oluşturma", "İLK", "", "05.01.2024 09:15"}))
             f.Close()
         End Using
     End Sub

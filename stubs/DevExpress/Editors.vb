@@ -252,7 +252,10 @@ Namespace DevExpress.XtraEditors
         End Function
     End Class
 
-    ''' <summary>EditValue is a Date or Nothing; Text is dd.MM.yyyy; the button opens a calendar.</summary>
+    ''' <summary>
+    ''' EditValue is a Date or Nothing; Text is dd.MM.yyyy, with HH:mm when the value has a time of
+    ''' day; the button opens a calendar.
+    ''' </summary>
     Public Class DateEdit
         Inherits ButtonEdit
 
@@ -273,7 +276,8 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Protected Overrides Function FormatText(value As Object) As String
-            Return If(TypeOf value Is Date, CDate(value).ToString("dd.MM.yyyy"), "")
+            If Not TypeOf value Is Date Then Return ""
+            Return CDate(value).ToString(If(CDate(value).TimeOfDay = TimeSpan.Zero, "dd.MM.yyyy", "dd.MM.yyyy HH:mm"))
         End Function
 
         Protected Overrides Function ParseText(text As String) As Object
