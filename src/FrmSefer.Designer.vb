@@ -514,18 +514,18 @@ Partial Class FrmSefer
         Me.txtCikisTar.MenuManager = Me.BarManager1
         Me.txtCikisTar.Name = "txtCikisTar"
         Me.txtCikisTar.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
-        Me.txtCikisTar.Properties.CalendarTimeEditing = DevExpress.Utils.DefaultBoolean.[False]
+        Me.txtCikisTar.Properties.CalendarTimeEditing = DevExpress.Utils.DefaultBoolean.[True]
         Me.txtCikisTar.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Me.txtCikisTar.Properties.CalendarTimeProperties.DisplayFormat.FormatString = "g"
         Me.txtCikisTar.Properties.CalendarTimeProperties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.txtCikisTar.Properties.CalendarTimeProperties.EditFormat.FormatString = "g"
         Me.txtCikisTar.Properties.CalendarTimeProperties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.txtCikisTar.Properties.CalendarTimeProperties.MaskSettings.Set("mask", "g")
-        Me.txtCikisTar.Properties.DisplayFormat.FormatString = ""
+        Me.txtCikisTar.Properties.DisplayFormat.FormatString = "g"
         Me.txtCikisTar.Properties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.txtCikisTar.Properties.EditFormat.FormatString = ""
+        Me.txtCikisTar.Properties.EditFormat.FormatString = "g"
         Me.txtCikisTar.Properties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.txtCikisTar.Properties.MaskSettings.Set("mask", "")
+        Me.txtCikisTar.Properties.MaskSettings.Set("mask", "g")
         Me.txtCikisTar.Size = New System.Drawing.Size(158, 20)
         Me.txtCikisTar.TabIndex = 1
         '

@@ -16,7 +16,7 @@ Public Class FrmSefer
     Dim Msg As ObredexCommon.Obredex.Editors.Messages = New ObredexCommon.Obredex.Editors.Messages(Islemler.ApplicationName)
     Public Sub New()
         InitializeComponent()
-        ' If the query fails, the plate list stays empty and no message is shown.
+        ' If a query fails, the connection is closed and the error is shown.
         Try
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
@@ -54,6 +54,8 @@ Public Class FrmSefer
             txtplaka.Properties.ValueMember = "ARACID"
             txtplaka.Properties.DisplayMember = "PLAKA"
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -127,10 +129,12 @@ Public Class FrmSefer
             If txtCikisKm.Text = "" Then
                 Msg.Mesaj("Lütfen Çıkış Km Giriniz ...", True)
                 txtCikisKm.Focus()
+                Exit Sub
             End If
             If txtDonusKm.Text = "" Then
                 Msg.Mesaj("Lütfen Dönüş Km Giriniz ...", True)
                 txtDonusKm.Focus()
+                Exit Sub
             End If
             ' Val reads only the leading digits and gives 0 for empty text. For example,
             ' Val("12a") is 12.
@@ -142,17 +146,21 @@ Public Class FrmSefer
             If txtGorevYeri.Text = "" Then
                 Msg.Mesaj("Lütfen Görev Yerini Giriniz ...", True)
                 txtGorevYeri.Focus()
+                Exit Sub
             End If
             If txtGorevlendiren.Text = "" Then
                 Msg.Mesaj("Lütfen Görevlendireni Belirtiniz ...", True)
                 txtGorevlendiren.Focus()
+                Exit Sub
             End If
             If txtGorevli.Text = "" Then
                 Msg.Mesaj("Lütfen Görevliyi Belirtiniz ... ", True)
                 txtGorevli.Focus()
+                Exit Sub
             End If
             If txtAciklama.Text = "" Then
                 Msg.Mesaj("Lütfen Açıklama Giriniz ...", True)
+                Exit Sub
             End If
             ' The total time runs from the departure to the return date and time, e.g. 08:00 to 17:30
             ' on the same day is "9 Saat 30 Dakika".
@@ -164,19 +172,19 @@ Public Class FrmSefer
             Cmd.Connection = Baglan
             ' The displayed plate, not ARACID, keys both the delete and the insert.
             If Not txtplaka.Text = "" Then
-                ' Every trip already stored under this plate text is deleted first, so the table
-                ' keeps at most one trip per plate after a save.
-                Cmd.CommandText = "DELETE FROM " & Islemler.SirketName & "..TARC_SEFER WHERE ARACPLAKA=@ARACPLAKA"
+                ' A trip already stored under this plate text with the same departure is deleted
+                ' first, so saving the same trip again replaces it; the plate's other trips stay.
+                Cmd.CommandText = "DELETE FROM " & Islemler.SirketName & "..TARC_SEFER WHERE ARACPLAKA=@ARACPLAKA AND CIKISTAR=@CIKISTAR"
                 Cmd.Parameters.AddWithValue("@ARACPLAKA", txtplaka.Text.Trim)
+                ' Dates are sent as text in the form "yyyyMMdd HH:mm". For example, 5 Jan 2024
+                ' 14:30 becomes "20240105 14:30".
+                Cmd.Parameters.AddWithValue("@CIKISTAR", CDate(Me.txtCikisTar.EditValue.ToString).ToString("yyyyMMdd HH:mm"))
                 Cmd.ExecuteNonQuery()
                 Cmd.CommandText = "INSERT INTO " & Islemler.SirketName & "..TARC_SEFER(" & vbCrLf & vbCrLf &
                     "      ARACPLAKA,CIKISTAR,DONUSTAR,TOPLAMSURE,CIKISKM,DONUSKM,TOPLAMKM,GOREVYER,GOREVLENDIREN,GOREVLI,ACIKLAMA)" & vbCrLf &
                 "VALUES(@ARACPLAKA,@CIKISTAR," & vbCrLf & "@DONUSTAR,@TOPLAMSURE," & vbCrLf &
                 "@CIKISKM,@DONUSKM,@TOPLAMKM,@GOREVYER," & vbCrLf &
                 "@GOREVLENDIREN,@GOREVLI,@ACIKLAMA)"
-                ' Dates are sent as text in the form "yyyyMMdd HH:mm". For example, 5 Jan 2024
-                ' 14:30 becomes "20240105 14:30".
-                Cmd.Parameters.AddWithValue("@CIKISTAR", CDate(Me.txtCikisTar.EditValue.ToString).ToString("yyyyMMdd HH:mm"))
                 Cmd.Parameters.AddWithValue("@DONUSTAR", CDate(Me.txtDonusTar.EditValue.ToString).ToString("yyyyMMdd HH:mm"))
                 Cmd.Parameters.AddWithValue("@TOPLAMSURE", Me.txtToplamSure.Text.Trim)
                 Cmd.Parameters.AddWithValue("@CIKISKM", Me.txtCikisKm.Text.Trim)
@@ -192,6 +200,8 @@ Public Class FrmSefer
             End If
         Catch ex As Exception
             Msg.Hata(ex)
+        Finally
+            Baglan.Close()
         End Try
     End Sub
 

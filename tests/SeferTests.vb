@@ -88,8 +88,9 @@ Public Class SeferTests
     End Sub
 
     <Test>
-    Public Sub Kaydet_EksikVeTersBilgiReddedilir_DigerleriUyaripKaydeder()
-        Dim plaka = Arac("Aktif")
+    Public Sub Kaydet_EksikVeTersBilgiReddedilir_AracinSeferleriKalir()
+        Dim plaka = Arac("Aktif"), yer = "Bursa " & Ortak.Ek
+        Ortak.Calistir("INSERT INTO TARC_SEFER(ARACPLAKA,GOREVYER) VALUES('-',@y)", "@y", yer)
         Using k As New Kullanici()
             Dim f As New FrmSefer : f.Show()
             f.btnKaydet.PerformClick()
@@ -107,11 +108,16 @@ Public Class SeferTests
                 "Lütfen Seferin Dönüş Tarihini Belirtiniz ...", "Sefer Çıkış Tarihi Sefer Dönüş Tarihinden Küçük Olamaz ...",
                 "Sefer Cıkış Km Sefer Dönüş Km'den Küçük Olamaz ..."}))
             k.Mesajlar.Clear()
-            f.txtCikisKm.Text = "" : f.txtDonusKm.Text = ""
+            f.txtCikisKm.Text = "" : f.txtDonusKm.Text = "250"
             f.btnKaydet.PerformClick()
-            Assert.That(k.Mesajlar, [Is].EqualTo({"Lütfen Çıkış Km Giriniz ...", "Lütfen Dönüş Km Giriniz ...", "Lütfen Görev Yerini Giriniz ...",
-                "Lütfen Görevlendireni Belirtiniz ...", "Lütfen Görevliyi Belirtiniz ... ", "Lütfen Açıklama Giriniz ..."}))
-            Assert.That(Seferler(plaka).Rows.Count, [Is].EqualTo(1))
+            Assert.That(k.Mesajlar, [Is].EqualTo({"Lütfen Çıkış Km Giriniz ..."}))
+            Assert.That(Seferler(plaka).Rows, [Is].Empty)
+            ' Aracın yeni bir seferi önceki seferlerini silmez.
+            Doldur(f, plaka, "07.01.2024 08:00", "07.01.2024 12:00", "100", "250", yer, "Birinci")
+            f.btnKaydet.PerformClick()
+            Doldur(f, plaka, "08.01.2024 08:00", "08.01.2024 12:00", "250", "300", yer, "İkinci")
+            f.btnKaydet.PerformClick()
+            Assert.That(Seferler(plaka).Rows.Cast(Of DataRow).Select(Function(r) r("ACIKLAMA")), [Is].EquivalentTo({"Birinci", "İkinci"}))
             f.Close()
         End Using
     End Sub

@@ -253,8 +253,8 @@ Namespace DevExpress.XtraEditors
     End Class
 
     ''' <summary>
-    ''' EditValue is a Date or Nothing; Text is dd.MM.yyyy, with HH:mm when the value has a time of
-    ''' day; the button opens a calendar.
+    ''' EditValue is a Date or Nothing; Text is dd.MM.yyyy, with HH:mm when the mask is "g" (date and
+    ''' time; other masks take the date alone); the button opens a calendar.
     ''' </summary>
     Public Class DateEdit
         Inherits ButtonEdit
@@ -277,11 +277,17 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Function FormatText(value As Object) As String
             If Not TypeOf value Is Date Then Return ""
-            Return CDate(value).ToString(If(CDate(value).TimeOfDay = TimeSpan.Zero, "dd.MM.yyyy", "dd.MM.yyyy HH:mm"))
+            Return CDate(value).ToString(If(TakesTime(), "dd.MM.yyyy HH:mm", "dd.MM.yyyy"))
         End Function
 
         Protected Overrides Function ParseText(text As String) As Object
-            Return ParseDate(text)
+            Dim d = ParseDate(text)
+            Return If(d Is Nothing OrElse TakesTime(), d, CDate(d).Date)
+        End Function
+
+        Private Function TakesTime() As Boolean
+            Dim mask As Object = Nothing
+            Return Properties.MaskSettings.Values.TryGetValue("mask", mask) AndAlso CStr(mask) = "g"
         End Function
 
         Private Shared Function ParseDate(text As String) As Object

@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft SQL Server: splits a T-SQL batch into statements and rewrites each one for SQLite
-' (DB..TABLE, TOP n, WITH(NOLOCK), SCOPE_IDENTITY(), + between texts, ISNULL/LEN/GETDATE ...).
+' (DB..TABLE, TOP n, WITH(NOLOCK), SCOPE_IDENTITY(), + between texts, ISNULL/LEN/GETDATE, text compared with a date ...).
 Imports System.Text.RegularExpressions
 
 Module Translator
@@ -75,7 +75,7 @@ Module Translator
             ElseIf u = "@@ROWCOUNT" Then
                 t(i) = "changes()"
             ElseIf u.StartsWith("@") Then
-                t(i) = u
+                t(i) = If(ComparedToDate(t, i, params, u), "TCONV(" & u & ",'datetime')", u)
                 If Not used.Contains(u) Then used.Add(u)
             ElseIf s = "+" Then ' T-SQL joins texts with +
                 If IsText(t, PrevSig(t, i), params, False) OrElse IsText(t, nx, params, True) Then t(i) = "||"
@@ -152,6 +152,13 @@ Module Translator
             If t(k) = ")" Then depth -= 1 : If depth = 0 Then Return k
         Next
         Return t.Count
+    End Function
+
+    ''' <summary>Whether text parameter u is compared with a datetime column: SQL Server converts it to datetime.</summary>
+    Private Function ComparedToDate(t As List(Of String), i As Integer, params As IDictionary(Of String, Object), u As String) As Boolean
+        Dim op = PrevSig(t, i), v As Object = Nothing, type As String = Nothing
+        Return {"=", "<>", "!=", "<", ">", "<=", ">="}.Contains(At(t, op)) AndAlso params IsNot Nothing AndAlso params.TryGetValue(u, v) AndAlso
+            TypeOf v Is String AndAlso Store.ColumnTypes.TryGetValue(Unbracket(At(t, PrevSig(t, op))), type) AndAlso Store.KindOf(type) = "datetime"
     End Function
 
     ''' <summary>Whether the operand at j of a + is text: a string literal, a text parameter, a text column or a
