@@ -256,11 +256,12 @@ Partial Public Class frm_sofor_karti
                 Msg.Mesaj("Personel Kaydı Bulunamadı ...", True)
             End If
 
-            ' This close runs only when no exception occurred. Otherwise the connection stays open
-            ' until the next load closes it.
+            ' This close runs only when no exception occurred. Otherwise the Catch closes the
+            ' connection, and its open reader with it.
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
 
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
 

@@ -72,7 +72,7 @@ Partial Public Class frm_sofor_karti
 
                     ' This reads as (answer = OK) = False, so any answer other than OK stops the
                     ' save here.
-                    If Msg.Sor(Msg.AskSave, False) = DialogResult.OK = False Then Exit Sub
+                    If Msg.Sor(Msg.AskSave, False) = DialogResult.OK = False Then Baglan.Close() : Exit Sub
                     SoforParametreleriEkle(Cmd)
                     Cmd.CommandText = "INSERT INTO " & Islemler.SirketName & "..TARC_SOFOR(PERADISOYADI, PERTCNO, PERDOGUMYERI, 
 PERDOGUMTAR, PERBABAADI, PERANNEADI, PERCINSIYET, PERMEDENIHAL, 
@@ -96,9 +96,10 @@ SELECT SCOPE_IDENTITY()"
                     SOFORNO = CInt(Cmd.ExecuteScalar())
                 Else
                     Dim Reader As SqlDataReader
-                    Cmd.CommandText = "select TOP 1 PERTCNO from " & Islemler.SirketName & "..TARC_SOFOR WITH(NOLOCK) WHERE PERTCNO=@tcno"
+                    Cmd.CommandText = "select TOP 1 PERTCNO from " & Islemler.SirketName & "..TARC_SOFOR WITH(NOLOCK) WHERE PERTCNO=@tcno AND PERID<>@perid"
                     Cmd.Parameters.Clear()
                     Cmd.Parameters.AddWithValue("@tcno", txttcno.Text.Trim)
+                    Cmd.Parameters.AddWithValue("@perid", SOFORNO)
                     Reader = Cmd.ExecuteReader
                     If Reader.Read Then
                         If Msg.Sor("Belirtmiş Olduğunuz T.C Kimlik No Daha Önce Tanımlanmış." & vbNewLine &
@@ -125,7 +126,7 @@ PERSRCNO=@srcno, PERSRCNO2=@srcno2,
 PERPSIKOTEKNIK=@psikoteknik, PERPSIKOGECERLILIKTAR=@psikogecerlilik,
 PERSERTIFIKANO=@sertifikano, PERISEGIRISTAR=@isegiristar, 
 PERAYRILISTAR=@ayrilistar, PERNETMAAS=@netmaas, 
-PERILKKULKOD=@ilkkulkod, PERILKTAR=@ilktar, PERSONKULKOD=@sonkulkod, PERSONTAR=@sontar,
+PERSONKULKOD=@sonkulkod, PERSONTAR=@sontar,
 PERRAPORTAR=@raportar
 WHERE PERID =@perid"
                     Cmd.ExecuteNonQuery()
@@ -157,11 +158,11 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
                 ' This clears the unsaved-changes flag that FormClosing checks.
                 bekle = False
             Catch ex As Exception
-                Msg.Hata(ex)
+                Msg.Hata(ex) : Exit Sub
             End Try
 
 
-            ' This is outside the inner Try, so a save that reported an error still resets the
+            ' A save that reported an error has left above, so only a completed save resets the
             ' form for Save and New.
             If e.Item.Name = btnKaydetYeni.Name Then
                 yeni_sofor()
@@ -182,7 +183,7 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
         Cmd.Parameters.AddWithValue("@ad", txtad.Text.Trim)
         Cmd.Parameters.AddWithValue("@tcno", txttcno.Text.Trim)
         Cmd.Parameters.AddWithValue("@dogumyeri", txtdogumyeri.Text.Trim)
-        Cmd.Parameters.AddWithValue("@dogumtar", CDate(txtdogumtar.EditValue.ToString).ToString("yyyyMMdd"))
+        Cmd.Parameters.AddWithValue("@dogumtar", If(txtdogumtar.Text.Trim = "", "", CDate(txtdogumtar.Text.Trim).ToString("yyyyMMdd")))
         Cmd.Parameters.AddWithValue("@babaadi", txtbabaadi.Text.Trim)
         Cmd.Parameters.AddWithValue("@anaadi", txtanaadi.Text.Trim)
         Cmd.Parameters.AddWithValue("@cinsiyet", Convert.ToString(txtCinsiyet.EditValue))
@@ -214,8 +215,8 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
         ' ends in the error handler.
         Cmd.Parameters.AddWithValue("@netmaas", Replace(CDec(txtnetmaas.Text.Trim).ToString.Trim, ",", "."))
         Cmd.Parameters.AddWithValue("@ilkkulkod", Islemler.KulKod)
-        ' The current user and time are sent as both the first and the last editor values, and the
-        ' UPDATE writes both pairs.
+        ' The current user and time are sent as both the first and the last editor values. The INSERT
+        ' writes both pairs; the UPDATE writes only the last pair, so the creator stays.
         Cmd.Parameters.AddWithValue("@ilktar", Now.ToString("yyyyMMdd HH:mm:ss"))
         Cmd.Parameters.AddWithValue("@sonkulkod", Islemler.KulKod)
         Cmd.Parameters.AddWithValue("@sontar", Now.ToString("yyyyMMdd HH:mm:ss"))
@@ -301,6 +302,7 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
                 Next
             End If
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 

@@ -71,6 +71,7 @@ Public Class SoforKartiTests
         Using k As New Kullanici()
             Dim f = KartAc()
             Dim tc = Doldur(f)
+            f.txtdogumtar.Text = ""
             f.txtmedenihali.SelectedItem = "Evli"
             f.txtCinsiyet.SelectedIndex = 1
             f.txtlogo.Images.Add(New Bitmap(5, 5))
@@ -81,6 +82,7 @@ Public Class SoforKartiTests
             Assert.That(Sofor("PERCINSIYET", id), [Is].EqualTo("Kadın"))
             Assert.That(Sofor("PERISEGIRISTAR", id), [Is].EqualTo(New Date(2020, 2, 1)))
             Assert.That(Sofor("PERNETMAAS", id), [Is].EqualTo(12500.5D))
+            Assert.That(Sofor("PERDOGUMTAR", id), [Is].EqualTo(Sofor("PERAYRILISTAR", id)))
             Assert.That(Resim(id), [Is].EqualTo(2))
             f.txtad.Text = "Güncel " & Ortak.Ek
             f.btnKaydet.PerformClick()
@@ -91,7 +93,12 @@ Public Class SoforKartiTests
             f.btnKaydetYeni.PerformClick()
             Assert.That(Sofor("PERADISOYADI", id), [Is].EqualTo("Son " & Ortak.Ek))
             Assert.That(f.txtid.Text & f.txtad.Text & f.txttcno.Text, [Is].Empty)
-            Assert.That(k.Mesajlar, [Is].EqualTo({Kaydet, Kaydedildi, AyniTc, Kaydedildi, AyniTc, Kaydedildi}))
+            Doldur(f)
+            f.txtnetmaas.Text = ""
+            f.btnKaydetYeni.PerformClick()
+            Assert.That(f.txtad.Text, [Is].EqualTo("Şoför " & Ortak.Ek))
+            Assert.That(k.Mesajlar.Take(5), [Is].EqualTo({Kaydet, Kaydedildi, Kaydedildi, Kaydedildi, Kaydet}))
+            Assert.That(k.Mesajlar(5), Does.Contain("Decimal"))
             f.Close()
         End Using
     End Sub
@@ -200,8 +207,9 @@ Public Class SoforKartiTests
             Assert.That(k.Mesajlar.Single(), Does.Contain("Integer"))
             Dim id = SoforKaydet(f)
             Ortak.Calistir("UPDATE TARC_SOFOR SET PERILKKULKOD='İLK',PERILKTAR='20240105 09:15:00' WHERE PERID=@id", "@id", id)
+            f.btnKaydet.PerformClick()
             f.btnKayitBilgisi.PerformClick()
-            Assert.That(k.Mesajlar.Skip(1), [Is].EqualTo({Kaydet, Kaydedildi}))
+            Assert.That(k.Mesajlar.Skip(1), [Is].EqualTo({Kaydet, Kaydedildi, Kaydedildi}))
             Assert.That(satirlar.Rows.Count, [Is].EqualTo(2))
             Assert.That(satirlar.Rows(0).ItemArray.Take(3), [Is].EqualTo({"Güncelleme", ObredexCommon.Islemler.KulKod, ""}))
             Assert.That(CStr(satirlar.Rows(0)(3)), Does.StartWith(Date.Today.ToString("dd.MM.yyyy ")))
