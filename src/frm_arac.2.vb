@@ -24,14 +24,14 @@ Partial Public Class frm_arac
     Sub New()
         InitializeComponent()
         ' The lists are loaded only after InitializeComponent, so the controls it creates already
-        ' exist. Any exception is swallowed so the form still opens. A failure in one loader skips
+        ' exist. Any exception is shown and the form still opens. A failure in one loader skips
         ' the loaders after it, leaving those lists unloaded.
         Try
             PlakaGetir()
             GorevlendirenGetir()
             GorevliGetir()
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
 
     End Sub

@@ -399,8 +399,13 @@ Partial Public Class frm_arac
                 txtbekle.Text = "0"
 
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Else
+                dr.Close()
+                If Baglan.State = ConnectionState.Open Then Baglan.Close()
             End If
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 

@@ -152,6 +152,21 @@ Partial Public Class frm_arac
                 Catch ex As Exception
 
                 End Try
+                ' The photos added to the new vehicle are written as on the update path, numbered
+                ' from 1. The placeholder a new card shows is not a photo and is left out.
+                Dim sira As Integer = 0
+                For I As Integer = 0 To txtresim.Images.Count - 1
+                    Dim RESIMLER As Byte() = Con.ImageToData(txtresim.Images.Item(I))
+                    If RESIMLER.SequenceEqual(Con.ImageToData(My.Resources.ResimYok)) Then Continue For
+                    sira += 1
+                    komut.Parameters.Clear()
+                    komut.CommandText = "INSERT INTO " & Islemler.SirketName & "..RESIMLER(RESIMMODUL,RESIMKONU,RESIMTIP,RESIMREFNO,RESIMITEMNO," &
+                                    "RESIMDETAY,RESIMACIKLAMA,RESIMKOD) VALUES('" & 120 & "','" & 1 & "',1,@ARACID,@ITEMNO,@img,'',@ARACID)"
+                    komut.Parameters.AddWithValue("@ARACID", vArac.ToString)
+                    komut.Parameters.AddWithValue("@ITEMNO", sira)
+                    komut.Parameters.AddWithValue("@img", RESIMLER)
+                    komut.ExecuteNonQuery()
+                Next
                 komut.Parameters.Clear()
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
 
@@ -208,7 +223,7 @@ Partial Public Class frm_arac
 
                 ' With no images the loop runs from 0 to -1 and inserts nothing, so the vehicle is
                 ' left without photos after the delete above. Item numbers start at 1 and follow
-                ' the control's order. Photos are written only on this update path.
+                ' the control's order.
                 For I As Integer = 0 To CInt(txtresim.Images.Count - 1)
                     Dim RESIMLER As Byte()
                     Dim img As Image
@@ -284,11 +299,11 @@ Partial Public Class frm_arac
         komut.Parameters.AddWithValue("@SATCARFAX", txtsatfax.Text.Trim)
         komut.Parameters.AddWithValue("@SATALINMATAR", If(txtsatalinmatar.Text.Trim = "", "", CDate(txtsatalinmatar.Text.Trim).ToString("yyyyMMdd")))
         komut.Parameters.AddWithValue("@SATEVRAKNO", txtsatevrakno.Text.Trim)
-        komut.Parameters.AddWithValue("@SATFIYAT", Replace(CSng(vSATFIYAT).ToString, ",", "."))
-        komut.Parameters.AddWithValue("@SATMASRAF", Replace(CSng(vSATEKMASRAF).ToString, ",", "."))
+        komut.Parameters.AddWithValue("@SATFIYAT", Replace(CDec(vSATFIYAT).ToString, ",", "."))
+        komut.Parameters.AddWithValue("@SATMASRAF", Replace(CDec(vSATEKMASRAF).ToString, ",", "."))
         komut.Parameters.AddWithValue("@SATGARANTIBAS", If(txtsatgarantibaslangic.Text.Trim = "", "", CDate(txtsatgarantibaslangic.Text.Trim).ToString("yyyyMMdd")))
         komut.Parameters.AddWithValue("@SATGARANTIBIT", If(txtsatgarantibitis.Text.Trim = "", "", CDate(txtsatgarantibitis.Text.Trim).ToString("yyyyMMdd")))
-        komut.Parameters.AddWithValue("@SATKM", Replace(CSng(vSATKM).ToString, ",", "."))
+        komut.Parameters.AddWithValue("@SATKM", Replace(CDec(vSATKM).ToString, ",", "."))
         komut.Parameters.AddWithValue("@SATKMTAR", If(txtsatkmbaslangictar.Text.Trim = "", "", CDate(txtsatkmbaslangictar.Text.Trim).ToString("yyyyMMdd")))
         komut.Parameters.AddWithValue("@SATNOT", txtsatnot.Text.Trim)
         komut.Parameters.AddWithValue("@ARACNOT", txtnot.Text.Trim)

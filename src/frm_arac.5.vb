@@ -7,7 +7,7 @@ Partial Public Class frm_arac
 
     ''' <summary>
     ''' Loads the double-clicked insurance policy into the editors. If no row matches, a message is
-    ''' shown. Any exception is ignored and the editors keep their old values.
+    ''' shown. Any exception is shown; the editors set before it keep what was read.
     ''' </summary>
     Private Sub GridControl2_DoubleClick(sender As Object, e As EventArgs) Handles GridControl2.DoubleClick
         Try
@@ -41,12 +41,13 @@ Partial Public Class frm_arac
                 Msg.Mesaj("Kayıt Bulunamadı ...", True)
             End If
         Catch ex As Exception
-
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 
     ''' <summary>
-    ''' Loads the double-clicked vehicle tax row into the editors. Exceptions are ignored.
+    ''' Loads the double-clicked vehicle tax row into the editors. Exceptions are shown.
     ''' </summary>
     Private Sub GridControl1_DoubleClick(sender As Object, e As EventArgs) Handles GridControl1.DoubleClick
         Try
@@ -75,7 +76,7 @@ Partial Public Class frm_arac
                 txtmtvyil.SelectedItem = CInt(MTVoku.Item("DONEM").ToString)
                 txtmtvaciklama.Text = MTVoku.Item("ACIKLAMA").ToString
                 ' ODENDI text is converted to Boolean. Any value other than "True"/"False" throws
-                ' and is swallowed by the empty Catch.
+                ' and is shown by the Catch.
                 chkmtvodendi.Checked = MTVoku.Item("ODENDI").ToString
                 MTVoku.Close()
             Else
@@ -84,7 +85,8 @@ Partial Public Class frm_arac
             End If
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
-
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -168,7 +170,7 @@ Partial Public Class frm_arac
             ' The vehicle is reloaded so the fine list reflects the deletion.
             eski_arac(txtid.Text.Trim)
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -210,10 +212,10 @@ Partial Public Class frm_arac
             komut.Parameters.AddWithValue("@CEZA_TAR", If(txtcezatar.Text.Trim = "", "", CDate(txtcezatar.Text.Trim).ToString("yyyyMMdd")))
             komut.Parameters.AddWithValue("@CEZA_NO", txtcezano.Text.Trim)
             komut.Parameters.AddWithValue("@CEZA_TEBLIGTAR", If(txtcezatebligtar.Text.Trim = "", "", CDate(txtcezatebligtar.Text.Trim).ToString("yyyyMMdd")))
-            ' The amount goes through Single and has its comma swapped for a dot, so the stored
-            ' text uses a dot separator. For example, 1.250,50 becomes "1250,5" under a comma
-            ' culture, then "1250.5".
-            komut.Parameters.AddWithValue("@CEZA_TUTAR", Replace(Convert.ToSingle(tutar).ToString, ",", "."))
+            ' The amount stays a Decimal and has its comma swapped for a dot, so the stored
+            ' text uses a dot separator. For example, 1.250,50 becomes "1250,50" under a comma
+            ' culture, then "1250.50".
+            komut.Parameters.AddWithValue("@CEZA_TUTAR", Replace(Convert.ToDecimal(tutar).ToString, ",", "."))
             komut.Parameters.AddWithValue("@CEZA_SURUCU", txtcezasurucu.Text.Trim)
             komut.Parameters.AddWithValue("@CEZA_ACIKLAMA", txtcezaaciklama.Text.Trim)
             komut.Parameters.AddWithValue("@CEZA_MADDESI", txtcezamaddeleri.EditValue.ToString.Trim)
@@ -222,7 +224,7 @@ Partial Public Class frm_arac
             komut.Parameters.AddWithValue("@CEZA_ODEMENO", txtcezaodemeno.Text.Trim)
             ' With no payment type selected, an empty string is stored.
             komut.Parameters.AddWithValue("@CEZA_ODEMETURU", If(txtcezaodemeturu.SelectedIndex = -1, "", txtcezaodemeturu.SelectedItem.ToString.Trim))
-            komut.Parameters.AddWithValue("@CEZA_ODEMETUTAR", Replace(Convert.ToSingle(odentutar).ToString, ",", "."))
+            komut.Parameters.AddWithValue("@CEZA_ODEMETUTAR", Replace(Convert.ToDecimal(odentutar).ToString, ",", "."))
             komut.Parameters.AddWithValue("@CEZA_ID", txtcezaid.Text.Trim)
             ' An empty or "0" id means the fine has not been stored yet, so it is inserted.
             ' Otherwise the row with that CEZA_ID is updated. @CEZA_ID is added in both cases, but
@@ -407,6 +409,7 @@ CEZA_ODEMETUTAR=@CEZA_ODEMETUTAR where CEZA_ID=@CEZA_ID"
                 ' uses.
                 sr = New IO.StreamReader(choofdlog.FileName, System.Text.Encoding.Default)
                 txtnot.Text = sr.ReadToEnd()
+                sr.Close()
             Else
                 Exit Sub
             End If
@@ -494,7 +497,9 @@ CEZA_ODEMETUTAR=@CEZA_ODEMETUTAR where CEZA_ID=@CEZA_ID"
                 yeni_arac()
                 Msg.Mesaj(Msg.Deleted)
             End If
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
             Exit Sub
         End Try

@@ -453,7 +453,8 @@ Partial Public Class frm_arac
 
 
     ''' <summary>
-    ''' Errors while loading a slip are swallowed with no message.
+    ''' An error while loading a slip is shown and the editor is cleared for a new slip, so a
+    ''' half-loaded slip is not saved over with the previous slip's lines.
     ''' </summary>
     Private Sub GridControl7_DoubleClick(sender As Object, e As EventArgs) Handles GridControl7.DoubleClick
         Try
@@ -508,7 +509,8 @@ Partial Public Class frm_arac
 
 
         Catch ex As Exception
-
+            Msg.Hata(ex)
+            yenibakim()
         End Try
     End Sub
 End Class

@@ -51,6 +51,8 @@ Partial Public Class frm_arac
             ' Focus goes to the first blank row, ready for entry.
             GridView6.FocusedRowHandle = 0
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -269,12 +271,13 @@ Partial Public Class frm_arac
             If top.ShowDialog() = DialogResult.OK Then
                 For Each sFileName As String In top.FileNames
                     ' Image.FromFile keeps each file open while the image lives. A file that fails
-                    ' to load ends the loop silently, and the images added before it stay.
+                    ' to load ends the loop with an error message, and the images added before it
+                    ' stay.
                     txtresim.Images.Add(System.Drawing.Image.FromFile(sFileName))
                 Next
             End If
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
     Private Sub btnFotoSil_Click(sender As Object, e As EventArgs) Handles btnFotoSil.Click
@@ -392,9 +395,9 @@ Partial Public Class frm_arac
             komut.Parameters.AddWithValue("@POLICENO", txtsigortapoliceno.Text.Trim)
             komut.Parameters.AddWithValue("@FIRMA", txtsigortafirma.Text.Trim)
             komut.Parameters.AddWithValue("@ACIKLAMA", txtsigortaaciklama.Text.Trim)
-            ' The amount goes through Single and then any comma becomes a dot. So 1234,5 under a
+            ' The amount stays a Decimal and then any comma becomes a dot. So 1234,5 under a
             ' comma-decimal culture is sent as "1234.5".
-            komut.Parameters.AddWithValue("@TUTAR", Replace(Convert.ToSingle(tutar).ToString.Trim, ",", "."))
+            komut.Parameters.AddWithValue("@TUTAR", Replace(Convert.ToDecimal(tutar).ToString.Trim, ",", "."))
             ' An empty or "0" id means a new policy; any other value updates that row.
             If txtsigortaid.Text.Trim = "" Or txtsigortaid.Text.Trim = "0" Then
                 komut.CommandText = "INSERT INTO " & Islemler.SirketName & "..TARC_SIGORTA(ARACID,TIP,BASTAR,BITTAR," & vbNewLine &

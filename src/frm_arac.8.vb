@@ -257,7 +257,8 @@ Partial Public Class frm_arac
             txtGorevli.Properties.ValueMember = "PERID"
             txtGorevli.Properties.DisplayMember = "PERADI"
         Catch ex As Exception
-
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
     Sub PlakaGetir()
@@ -361,6 +362,7 @@ Partial Public Class frm_arac
 
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
     End Sub

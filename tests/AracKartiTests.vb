@@ -154,9 +154,12 @@ Public Class AracKartiTests
             Assert.That(Ortak.Deger("SELECT ARACLOGKONU FROM SIRKET..TARC_ARACLOG WHERE ARACLOGARACID=@id", "@id", id), [Is].EqualTo(1))
             Assert.That(f.sayfa_sigorta.PageVisible And f.btnSil.Enabled, [Is].True)
             f.txtmarka.Text = "Ford"
+            f.txtsatfiyat.Text = "1.234.567,89"
+            f.txtsatbaslangickm.Text = "12345678"
             f.txtresim.Images.Add(New Bitmap(8, 8))
             f.btnKaydet.PerformClick()
             Assert.That(Ortak.Deger("SELECT MARKA FROM SIRKET..TARC_BILGILERI WHERE ARACID=@id", "@id", id), [Is].EqualTo("Ford"))
+            Assert.That({AracAlani(id, "SATFIYAT"), AracAlani(id, "SATKM")}, [Is].EqualTo(New Object() {1234567.89D, 12345678}))
             Assert.That(Ortak.Deger("SELECT COUNT(*) FROM SIRKET..TARC_ARACLOG WHERE ARACLOGARACID=@id AND ARACLOGKONU=2", "@id", id), [Is].EqualTo(1))
             Assert.That(Ortak.Deger("SELECT COUNT(*) FROM SIRKET..RESIMLER WHERE RESIMREFNO=@id AND RESIMKONU=1", "@id", id), [Is].EqualTo(1))
             Assert.That(f.txtresim.Images.Count, [Is].EqualTo(1))
@@ -381,6 +384,14 @@ Public Class AracKartiTests
             Assert.That(Boyutlar(f), [Is].EqualTo({6}))
             f.btnFotoSil.PerformClick()
             Assert.That(Boyutlar(f), [Is].EqualTo({128}), "yer tutucu")
+
+            ' Yeni araca eklenenler ilk kayıtta yazılır; yeni kartın yer tutucusu fotoğraf sayılmaz.
+            Yap(Sub() f.BarButtonItem1.PerformClick())
+            Yap(Sub() f.btnFotoEkle.PerformClick(), """" & a & """ """ & b & """")
+            Assert.That(Boyutlar(f), [Is].EqualTo({128, 4, 6}))
+            Yap(Sub() id = AracKaydet(f))
+            Assert.That(kayitli(), [Is].EqualTo({1, 2}))
+            Assert.That(Boyutlar(f), [Is].EqualTo({4, 6}), "yeni araç yeniden yüklenen")
         Finally
             Kapat(f)
             Directory.Delete(klasor, True)
@@ -560,6 +571,11 @@ Public Class AracKartiTests
             Assert.That(f.txtbekle.Text, [Is].EqualTo("0"), "yükleme sonuna dek gitti")
             ListedenYukle(f, tescilli)
             Assert.That(f.txtruhtesciltar.Text, [Is].EqualTo("20.03.2021"))
+            ' Tarihleri ve tutarları NULL olan (programın yazmadığı) bir satır yüklenemez: hata gösterilir.
+            Dim eksik = CInt(Ortak.Deger("INSERT INTO TARC_BILGILERI(ARACCINSI,DURUMU,PLAKA,YIL) VALUES('Otomobil','Aktif',@p,2020) SELECT SCOPE_IDENTITY()", "@p", YeniPlaka()))
+            Dim mesajlar = ListedenYukle(f, eksik)
+            Ortak.Calistir("DELETE FROM TARC_BILGILERI WHERE ARACID=@id", "@id", eksik)
+            Assert.That(mesajlar, [Is].EqualTo({"Conversion from string """" to type 'Date' is not valid."}))
         Finally
             Kapat(f)
         End Try

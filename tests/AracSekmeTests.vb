@@ -95,9 +95,10 @@ Public Class AracSekmeTests
             Assert.That({f.txtsigortaid.Text, f.txtsigortatip.Text, f.txtsigortabaslangic.Text, f.txtsigortabitis.Text, f.txtsigortapoliceno.Text, f.txtsigortatutar.Text},
                         [Is].EqualTo({r.Rows(0)("ID").ToString, "Kasko", "10.01.2023", "10.01.2024", police, "1250,50"}))
             f.txtsigortafirma.Text = "Axa"
+            f.txtsigortatutar.Text = "1.234.567,89"
             f.btnSigortaKaydet.PerformClick()
             r = Satirlar("TARC_SIGORTA", "ARACID", id)
-            Assert.That(Alanlar(r.Rows(0), "FIRMA", "TIP"), [Is].EqualTo(New Object() {"Axa", 2}))
+            Assert.That(Alanlar(r.Rows(0), "FIRMA", "TIP", "TUTAR"), [Is].EqualTo(New Object() {"Axa", 2, 1234567.89D}))
             Assert.That(r.Rows.Count & f.GridView2.DataRowCount, [Is].EqualTo("11"))
             Assert.That(k.Mesajlar, [Is].EqualTo({Kaydedildi, Kaydedildi}))
         End Using
@@ -194,9 +195,12 @@ Public Class AracSekmeTests
                         [Is].EqualTo({r.Rows(0)("CEZA_ID").ToString, "05.03.2023", no, "1.000,00", "750,00", surucu, "Hız sınırını aşmak", "Nakit"}))
             Assert.That(f.chkcezaodendi.Checked, [Is].True)
             f.txtcezaaciklama.Text = "Güncel"
+            f.txtcezatutar.Text = "234.567,89"
+            f.txtcezaodenentutar.Text = "175.925,92"
             f.btnCezaKaydet.PerformClick()
             r = Satirlar("TARC_CEZA", "ARAC_ID", id)
             Assert.That(r.Rows.Count & r.Rows(0)("CEZA_ACIKLAMA") & f.GridView3.DataRowCount, [Is].EqualTo("1Güncel1"))
+            Assert.That(Alanlar(r.Rows(0), "CEZA_TUTAR", "CEZA_ODEMETUTAR"), [Is].EqualTo(New Object() {234567.89D, 175925.92D}))
             f.GridControl3.RaiseDoubleClick()
             f.btnCezaYeni.PerformClick()
             Assert.That(f.txtcezaid.Text & f.txtcezano.Text & f.txtcezasurucu.Text & f.txtcezamaddeaciklama.Text, [Is].Empty)
@@ -465,6 +469,17 @@ Public Class AracSekmeTests
             Assert.That(Satirlar("TARC_BAKFIS", "BAKFISARACID", id).Rows(0)("BAKFISEVRAKNO"), [Is].EqualTo("E" & Ortak.Ek))
             Assert.That(har.Rows.Count & ";" & har.Rows(1)("BAKHARMASRAF"), [Is].EqualTo("2;Filtre"))
             Assert.That(k.Mesajlar.Select(Function(m) m.Split(ControlChars.Lf)(0)), [Is].EqualTo({Sor, hata, Sor, Kaydedildi, Sor, hata}))
+
+            ' Açılamayan (tarihsiz) bir fiş hata verir ve kartı yeni fişe döndürür: açık fişin satırları ona kaydedilemez.
+            Dim tarihsiz = CInt(Ortak.Deger("INSERT INTO SIRKET..TARC_BAKFIS(BAKFISARACID,BAKFISEVRAKNO) VALUES(@id,'Tarihsiz') SELECT SCOPE_IDENTITY()", "@id", id))
+            f.GridView6.SetRowCellValue(1, "BAKHARMASRAF", "Filtre")
+            f.btnBakimKaydet.PerformClick()
+            f.GridView7.FocusedRowHandle = If(CInt(f.GridView7.GetRowCellValue(0, "BAKFISID")) = tarihsiz, 1, 0)
+            f.GridControl7.RaiseDoubleClick()
+            f.GridView7.FocusedRowHandle = 1 - f.GridView7.FocusedRowHandle
+            f.GridControl7.RaiseDoubleClick()
+            Assert.That(f.txtbakimid.Text & ";" & f.GridView6.GetRowCellValue(0, "BAKHARMASRAF") & ";" & f.GridView6.DataRowCount, [Is].EqualTo(";;101"))
+            Assert.That(k.Mesajlar.Skip(6), [Is].EqualTo({Sor, Kaydedildi, "Conversion from string """" to type 'Date' is not valid."}))
             f.Close()
         End Using
     End Sub
