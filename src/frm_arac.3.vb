@@ -397,12 +397,10 @@ Partial Public Class frm_arac
                 End If
 
                 txtbekle.Text = "0"
-
-                If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Else
                 dr.Close()
-                If Baglan.State = ConnectionState.Open Then Baglan.Close()
             End If
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)

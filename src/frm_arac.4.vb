@@ -155,9 +155,10 @@ Partial Public Class frm_arac
                 ' The photos added to the new vehicle are written as on the update path, numbered
                 ' from 1. The placeholder a new card shows is not a photo and is left out.
                 Dim sira As Integer = 0
+                Dim yerTutucu As Byte() = Con.ImageToData(My.Resources.ResimYok)
                 For I As Integer = 0 To txtresim.Images.Count - 1
                     Dim RESIMLER As Byte() = Con.ImageToData(txtresim.Images.Item(I))
-                    If RESIMLER.SequenceEqual(Con.ImageToData(My.Resources.ResimYok)) Then Continue For
+                    If RESIMLER.SequenceEqual(yerTutucu) Then Continue For
                     sira += 1
                     komut.Parameters.Clear()
                     komut.CommandText = "INSERT INTO " & Islemler.SirketName & "..RESIMLER(RESIMMODUL,RESIMKONU,RESIMTIP,RESIMREFNO,RESIMITEMNO," &
