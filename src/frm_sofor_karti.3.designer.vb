@@ -1,4 +1,0 @@
-Partial Class frm_sofor_karti
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
