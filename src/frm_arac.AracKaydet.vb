@@ -397,7 +397,7 @@ Partial Public Class frm_arac
         End Try
     End Sub
 
-    Private Sub BarButtonItem7_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem19.ItemClick
+    Private Sub BarButtonItem19_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem19.ItemClick
         Try
             Dim FRM As New frm_arac_listesi(Me)
             FRM.ShowDialog()

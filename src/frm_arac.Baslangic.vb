@@ -37,10 +37,9 @@ Partial Public Class frm_arac
     End Sub
 
     ''' <summary>
-    ''' The Handles clause, not the method name, decides when this runs: it is bound to
-    ''' BarButtonItem21. Exceptions from Close are ignored, so the click never surfaces an error.
+    ''' Exceptions from Close are ignored, so the click never surfaces an error.
     ''' </summary>
-    Private Sub BarButtonItem8_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem21.ItemClick
+    Private Sub BarButtonItem21_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem21.ItemClick
         Try
             Me.Close()
         Catch ex As Exception

@@ -90,7 +90,7 @@ Partial Public Class frm_arac
         End Try
     End Sub
 
-    Private Sub BarButtonItem3_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem1.ItemClick
+    Private Sub BarButtonItem1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem1.ItemClick
         Try
             ' When txtbekle holds "1", the user is asked before the form is reset. Cancelling
             ' keeps the current vehicle.
@@ -418,7 +418,7 @@ CEZA_ODEMETUTAR=@CEZA_ODEMETUTAR where CEZA_ID=@CEZA_ID"
         End Try
     End Sub
 
-    Private Sub BarButtonItem3_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick
+    Private Sub BarButtonItem3_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick
         Try
             ' An empty note is not written to a file.
             If txtnot.Text.Trim = "" Then
@@ -468,7 +468,7 @@ CEZA_ODEMETUTAR=@CEZA_ODEMETUTAR where CEZA_ID=@CEZA_ID"
     ''' Deletes the loaded vehicle from TARC_BILGILERI after confirmation. With no vehicle loaded,
     ''' the vehicle list is shown instead.
     ''' </summary>
-    Private Sub BarButtonItem18_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSil.ItemClick
+    Private Sub btnSil_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSil.ItemClick
         Try
 
             If Msg.Sor(Msg.AskDelete) = DialogResult.OK Then

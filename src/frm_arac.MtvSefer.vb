@@ -141,7 +141,7 @@ Partial Public Class frm_arac
         End Try
     End Sub
 
-    Private Sub BarButtonItem41_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYazdir.ItemClick
+    Private Sub btnYazdir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYazdir.ItemClick
         Try
             ' The print dialog receives only the vehicle id. It does not receive any tax or trip
             ' id.
@@ -306,7 +306,7 @@ Partial Public Class frm_arac
 
 
     End Sub
-    Private Sub GrdCntrlSfrBilgileri_DoubleClick_1(sender As Object, e As EventArgs) Handles GrdCntrlSfrBilgileri.DoubleClick
+    Private Sub GrdCntrlSfrBilgileri_DoubleClick(sender As Object, e As EventArgs) Handles GrdCntrlSfrBilgileri.DoubleClick
         Try
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()

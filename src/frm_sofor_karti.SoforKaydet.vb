@@ -242,7 +242,7 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
         End Try
     End Sub
 
-    Private Sub BarButtonItem3_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSil.ItemClick
+    Private Sub btnSil_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSil.ItemClick
         Try
             If Msg.Sor(Msg.AskDelete, False) = DialogResult.OK Then
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
@@ -265,7 +265,7 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
         End Try
     End Sub
 
-    Private Sub BarButtonItem5_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnListe.ItemClick
+    Private Sub btnListe_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnListe.ItemClick
         Try
             Dim sofor As New frm_sofor_list
             sofor.ShowDialog()
@@ -276,7 +276,7 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
     ''' <summary>
     ''' Only the controls listed here mark the form as changed.
     ''' </summary>
-    Private Sub txtanaadi_TextChanged(sender As Object, e As EventArgs) Handles txtRaporTar.TextChanged, txtsrc2.TextChanged, txtsrcno2.TextChanged, txtsrcno.TextChanged, txtsrcsertifikano.TextChanged, txtsrc.TextChanged, txtPsikoGecerlilik.TextChanged, txtnetmaas.TextChanged, txtisegiristar.TextChanged, txtehlverildigiyer.TextChanged, txtehlno.TextChanged, txtehlcsinif.TextChanged, txtEhlVerilisTar.TextChanged, txtAyrilisTar.TextChanged
+    Private Sub txtRaporTar_TextChanged(sender As Object, e As EventArgs) Handles txtRaporTar.TextChanged, txtsrc2.TextChanged, txtsrcno2.TextChanged, txtsrcno.TextChanged, txtsrcsertifikano.TextChanged, txtsrc.TextChanged, txtPsikoGecerlilik.TextChanged, txtnetmaas.TextChanged, txtisegiristar.TextChanged, txtehlverildigiyer.TextChanged, txtehlno.TextChanged, txtehlcsinif.TextChanged, txtEhlVerilisTar.TextChanged, txtAyrilisTar.TextChanged
         Try
             bekle = True
         Catch ex As Exception

@@ -24,7 +24,7 @@ Partial Public Class frm_sofor_karti
         End Try
     End Sub
 
-    Private Sub BarButtonItem7_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYazdir.ItemClick
+    Private Sub btnYazdir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYazdir.ItemClick
         Try
             Dim ds As Form = New FrmListDizaynTip(Enums.Design.Moduller.SOFOR_KARTI, txtid.Text.Trim, "", "")
             ds.ShowDialog()

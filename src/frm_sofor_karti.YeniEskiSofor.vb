@@ -277,7 +277,7 @@ Partial Public Class frm_sofor_karti
 
     End Sub
 
-    Private Sub BarButtonItem2_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnYeni.ItemClick
+    Private Sub btnYeni_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnYeni.ItemClick
 
         Try
 
@@ -298,7 +298,7 @@ Partial Public Class frm_sofor_karti
 
     End Sub
 
-    Private Sub BarButtonItem4_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnKapat.ItemClick
+    Private Sub btnKapat_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnKapat.ItemClick
 
         Try
             Me.Close()
