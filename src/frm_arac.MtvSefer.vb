@@ -186,10 +186,10 @@ Partial Public Class frm_arac
             ' fields and disables delete and print. If the id was already empty, the event does
             ' not fire.
             txtseferid.Text = ""
-            btn_Sil.Enabled = False
+            btnSeferSil.Enabled = False
             ' The plate defaults to the current vehicle. A blank or non-numeric txtid makes CInt
             ' throw, and the error is shown.
-            txt_plaka.EditValue = CInt(txtid.Text)
+            txtSeferPlaka.EditValue = CInt(txtid.Text)
             txtCikisTar.EditValue = Nothing
             txtDonusTar.EditValue = Nothing
             txtToplamKm.Text = ""
@@ -273,9 +273,9 @@ Partial Public Class frm_arac
             Dim Dt As New DataTable
             Adp.Fill(Dt)
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
-            txt_plaka.Properties.DataSource = Dt
-            txt_plaka.Properties.ValueMember = "ARACID"
-            txt_plaka.Properties.DisplayMember = "PLAKA"
+            txtSeferPlaka.Properties.DataSource = Dt
+            txtSeferPlaka.Properties.ValueMember = "ARACID"
+            txtSeferPlaka.Properties.DisplayMember = "PLAKA"
             ' Loading plates also refreshes the destination list.
             SeferGorevYeriGetir()
         Catch ex As Exception
@@ -323,7 +323,7 @@ Partial Public Class frm_arac
             myreader = Komut.ExecuteReader
             If myreader.Read = True Then
                 txtseferid.Text = Row("SFRID").ToString.Trim
-                txt_plaka.EditValue = CInt(Row("ARACID"))
+                txtSeferPlaka.EditValue = CInt(Row("ARACID"))
                 txtCikisTar.EditValue = CDate(Row("SFRCIKISTAR")).ToString("dd.MM.yyyy").Trim
                 txtCikisSaat.EditValue = Row("SFRCIKISSAAT").ToString.Trim
                 txtCikisKm.Text = Row("SFRCIKISKM").ToString.Trim
@@ -348,7 +348,7 @@ Partial Public Class frm_arac
                 txtDonusSaat.Enabled = True
                 txtDonusKm.Enabled = True
                 txtAciklama.Enabled = False
-                txt_plaka.Enabled = False
+                txtSeferPlaka.Enabled = False
                 txtGorevYeri.Enabled = False
                 txtGorevlendiren.Enabled = False
                 txtGorevli.Enabled = False
@@ -380,20 +380,20 @@ Partial Public Class frm_arac
                 txtGorevYeri.Enabled = True
                 txtGorevlendiren.Enabled = True
                 txtGorevli.Enabled = True
-                txt_plaka.Enabled = True
+                txtSeferPlaka.Enabled = True
                 txtCikisTar.Enabled = True
                 txtCikisSaat.Enabled = True
                 txtCikisKm.Enabled = True
-                btn_Sil.Enabled = False
+                btnSeferSil.Enabled = False
                 btnSeferYazdir.Enabled = False
             Else
                 txtDonusTar.Enabled = True
                 txtDonusSaat.Enabled = True
                 txtDonusKm.Enabled = True
-                btn_Sil.Enabled = True
+                btnSeferSil.Enabled = True
                 btnSeferYazdir.Enabled = True
                 txtAciklama.Enabled = False
-                txt_plaka.Enabled = False
+                txtSeferPlaka.Enabled = False
                 txtGorevYeri.Enabled = False
                 txtGorevlendiren.Enabled = False
                 txtGorevli.Enabled = False
@@ -407,7 +407,7 @@ Partial Public Class frm_arac
         End Try
     End Sub
 
-    Private Sub btn_Sil_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btn_Sil.ItemClick
+    Private Sub btnSeferSil_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSeferSil.ItemClick
         Try
             ' Nothing is deleted unless a saved trip is open.
             If txtseferid.Text.Trim = "" Or txtseferid.Text.Trim = "0" Then Exit Sub
@@ -469,8 +469,8 @@ Partial Public Class frm_arac
     Private Sub btnSeferKaydet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSeferKaydet.ItemClick
         Try
             If txtseferid.Text.Trim = "" Then
-                If txt_plaka.EditValue Is Nothing Then
-                    Msg.Mesaj("Lütfen Araç Plakası Belirtiniz ...", True) : txt_plaka.Focus() : Exit Sub
+                If txtSeferPlaka.EditValue Is Nothing Then
+                    Msg.Mesaj("Lütfen Araç Plakası Belirtiniz ...", True) : txtSeferPlaka.Focus() : Exit Sub
                 End If
                 If txtCikisTar.Text.Trim = "" Or txtCikisSaat.Text.Trim = "" Then
                     Msg.Mesaj("Lütfen Seferin Çıkış Tarihini ve Saatini Belirtiniz ...", True) : txtCikisTar.Focus() : Exit Sub
@@ -506,7 +506,7 @@ Partial Public Class frm_arac
                     "SFRGOREVYERI,SFRGOREVLENDIREN,SFRGOREVLI,SFRACIKLAMA,SFRDONUSTAR)" & vbNewLine &
                     "VALUES(@ARACID,@SFRCIKISTAR,@SFRCIKISSAAT,@SFRCIKISKM,@SFRGOREVYERI,@SFRGOREVLENDIREN,@SFRGOREVLI,@SFRACIKLAMA,'')" & vbNewLine &
                     "SELECT SCOPE_IDENTITY()"
-                komut.Parameters.AddWithValue("@ARACID", txt_plaka.EditValue.ToString)
+                komut.Parameters.AddWithValue("@ARACID", txtSeferPlaka.EditValue.ToString)
                 komut.Parameters.AddWithValue("@SFRCIKISTAR", CDate(txtCikisTar.EditValue).ToString("yyyyMMdd"))
                 komut.Parameters.AddWithValue("@SFRCIKISSAAT", CDate(txtCikisSaat.EditValue).ToString("HH:mm"))
                 komut.Parameters.AddWithValue("@SFRCIKISKM", txtCikisKm.Text.Trim)

@@ -336,11 +336,11 @@ Partial Class frm_arac
         Me.StandaloneBarDockControl6 = New DevExpress.XtraBars.StandaloneBarDockControl()
         Me.btnSeferKaydet = New DevExpress.XtraBars.BarButtonItem()
         Me.btnSeferYeni = New DevExpress.XtraBars.BarButtonItem()
-        Me.btn_Sil = New DevExpress.XtraBars.BarButtonItem()
+        Me.btnSeferSil = New DevExpress.XtraBars.BarButtonItem()
         Me.btnSeferYazdir = New DevExpress.XtraBars.BarButtonItem()
         Me.GroupControl21 = New DevExpress.XtraEditors.GroupControl()
         Me.LabelControl84 = New DevExpress.XtraEditors.LabelControl()
-        Me.txt_plaka = New DevExpress.XtraEditors.LookUpEdit()
+        Me.txtSeferPlaka = New DevExpress.XtraEditors.LookUpEdit()
         Me.LabelControl85 = New DevExpress.XtraEditors.LabelControl()
         Me.txtCikisTar = New DevExpress.XtraEditors.DateEdit()
         Me.txtCikisSaat = New DevExpress.XtraEditors.TimeEdit()
@@ -2352,11 +2352,11 @@ Partial Class frm_arac
         Me.btnSeferYeni.Id = 39
         Me.btnSeferYeni.Name = "btnSeferYeni"
         '
-        'btn_Sil
+        'btnSeferSil
         '
-        Me.btn_Sil.Caption = "Sil"
-        Me.btn_Sil.Id = 40
-        Me.btn_Sil.Name = "btn_Sil"
+        Me.btnSeferSil.Caption = "Sil"
+        Me.btnSeferSil.Id = 40
+        Me.btnSeferSil.Name = "btnSeferSil"
         '
         'btnSeferYazdir
         '
@@ -2370,7 +2370,7 @@ Partial Class frm_arac
         Me.Bar7.DockCol = 0
         Me.Bar7.DockRow = 0
         Me.Bar7.DockStyle = DevExpress.XtraBars.BarDockStyle.Standalone
-        Me.Bar7.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.btnSeferKaydet), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSeferYeni), New DevExpress.XtraBars.LinkPersistInfo(Me.btn_Sil), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSeferYazdir)})
+        Me.Bar7.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.btnSeferKaydet), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSeferYeni), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSeferSil), New DevExpress.XtraBars.LinkPersistInfo(Me.btnSeferYazdir)})
         Me.Bar7.StandaloneBarDockControl = Me.StandaloneBarDockControl6
         Me.Bar7.Text = "Seferler"
         '
@@ -2396,12 +2396,12 @@ Partial Class frm_arac
         Me.LabelControl84.Name = "LabelControl84"
         Me.LabelControl84.Text = "Plaka"
         '
-        'txt_plaka
+        'txtSeferPlaka
         '
-        Me.txt_plaka.Properties.NullText = ""
-        Me.txt_plaka.Location = New System.Drawing.Point(138, 28)
-        Me.txt_plaka.Name = "txt_plaka"
-        Me.txt_plaka.Size = New System.Drawing.Size(150, 20)
+        Me.txtSeferPlaka.Properties.NullText = ""
+        Me.txtSeferPlaka.Location = New System.Drawing.Point(138, 28)
+        Me.txtSeferPlaka.Name = "txtSeferPlaka"
+        Me.txtSeferPlaka.Size = New System.Drawing.Size(150, 20)
         '
         'LabelControl85
         '
@@ -2770,7 +2770,7 @@ Partial Class frm_arac
         Me.BarManager1.DockControls.Add(Me.StandaloneBarDockControl3)
         Me.BarManager1.DockControls.Add(Me.StandaloneBarDockControl6)
         Me.BarManager1.Form = Me
-        Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.btnSigortaKaydet, Me.btnSigortaYeni, Me.btnSigortaSil, Me.BarButtonItem38, Me.BarButtonItem39, Me.BarButtonItem40, Me.btnCezaKaydet, Me.btnCezaYeni, Me.btnCezaSil, Me.btnCezaYazdir, Me.btnMuayeneKaydet, Me.btnMuayeneYeni, Me.btnMuayeneSil, Me.btnMuayeneYazdir, Me.btnBakimKaydet, Me.btnBakimYeni, Me.btnBakimSil, Me.btnBakimYazdir, Me.btnSeferKaydet, Me.btnSeferYeni, Me.btn_Sil, Me.btnSeferYazdir})
+        Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.btnSigortaKaydet, Me.btnSigortaYeni, Me.btnSigortaSil, Me.BarButtonItem38, Me.BarButtonItem39, Me.BarButtonItem40, Me.btnCezaKaydet, Me.btnCezaYeni, Me.btnCezaSil, Me.btnCezaYazdir, Me.btnMuayeneKaydet, Me.btnMuayeneYeni, Me.btnMuayeneSil, Me.btnMuayeneYazdir, Me.btnBakimKaydet, Me.btnBakimYeni, Me.btnBakimSil, Me.btnBakimYazdir, Me.btnSeferKaydet, Me.btnSeferYeni, Me.btnSeferSil, Me.btnSeferYazdir})
         Me.BarManager1.MaxItemId = 42
         '
         'SplitContainerControl2
@@ -3049,7 +3049,7 @@ Partial Class frm_arac
         Me.GroupControl21.Controls.Add(Me.txtCikisSaat)
         Me.GroupControl21.Controls.Add(Me.txtCikisTar)
         Me.GroupControl21.Controls.Add(Me.LabelControl85)
-        Me.GroupControl21.Controls.Add(Me.txt_plaka)
+        Me.GroupControl21.Controls.Add(Me.txtSeferPlaka)
         Me.GroupControl21.Controls.Add(Me.LabelControl84)
         '
         'GroupControl23 (içerik)

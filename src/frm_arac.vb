@@ -36,7 +36,7 @@ Partial Public Class frm_arac
     ''' The trip-tab plate picker is a different control from txtplaka. Its EditValue is the lookup
     ''' key, not the plate as typed.
     ''' </summary>
-    Friend WithEvents txt_plaka As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents txtSeferPlaka As DevExpress.XtraEditors.LookUpEdit
     Friend WithEvents GroupControl21 As DevExpress.XtraEditors.GroupControl
     Friend WithEvents GroupControl22 As DevExpress.XtraEditors.GroupControl
     Friend WithEvents Bar7 As DevExpress.XtraBars.Bar
@@ -44,11 +44,7 @@ Partial Public Class frm_arac
     Friend WithEvents BarButtonItem41 As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents StandaloneBarDockControl6 As DevExpress.XtraBars.StandaloneBarDockControl
     Friend WithEvents btnSeferYeni As DevExpress.XtraBars.BarButtonItem
-    ''' <summary>
-    ''' btn_Sil and btnSil are different buttons whose names differ only by the underscore. Check
-    ''' which one a Handles clause names before changing either.
-    ''' </summary>
-    Friend WithEvents btn_Sil As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSeferSil As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents btnSeferYazdir As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents GroupControl23 As DevExpress.XtraEditors.GroupControl
     Friend WithEvents txtAciklama As DevExpress.XtraEditors.MemoEdit

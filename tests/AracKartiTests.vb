@@ -126,7 +126,7 @@ Public Class AracKartiTests
     Public Sub Acilis_ListeleriYukler_IlgiliSekmeleriGizler_DuzeniGeriYukler()
         Using k As New Kullanici()
             Dim f = KartAc()
-            Assert.That(CType(f.txt_plaka.Properties.DataSource, DataTable).Rows.Count, [Is].GreaterThan(0))
+            Assert.That(CType(f.txtSeferPlaka.Properties.DataSource, DataTable).Rows.Count, [Is].GreaterThan(0))
             Assert.That(CType(f.txtGorevli.Properties.DataSource, DataTable).Select("PERADI='Test Görevli " & Ortak.Ek & "'").Length, [Is].EqualTo(1))
             Assert.That(CType(f.txtcezamaddeleri.Properties.DataSource, DataTable).Select("CEZA_ACIKLAMA='Hız sınırını aşmak'").Length, [Is].GreaterThan(0))
             Assert.That(CType(f.txtmtvtipi.Properties.DataSource, DataTable).Rows.Count, [Is].EqualTo(2))
@@ -237,7 +237,7 @@ Public Class AracKartiTests
                         [Is].EqualTo("P-12024C-1GeçtiAnkara"))
             Assert.That(CDec(Ilk(f.GridControl7, "TOPLAM")), [Is].EqualTo(1500.5D))
             Assert.That(f.secbakimmastip.Items, Has.Member(masraf))
-            Assert.That(f.txt_plaka.EditValue, [Is].EqualTo(id))
+            Assert.That(f.txtSeferPlaka.EditValue, [Is].EqualTo(id))
             Assert.That(f.sayfa_sigorta.PageVisible And f.sayfa_sefer.PageVisible And f.btnSil.Enabled, [Is].True)
             Assert.That(f.txtbekle.Text, [Is].EqualTo("0"))
         Finally

@@ -308,7 +308,7 @@ Public Class AracSekmeTests
         Dim f = Kart(), id = CInt(f.txtid.Text)
         Using k As New Kullanici()
             f.btnSeferYeni.PerformClick()
-            Assert.That(f.txt_plaka.EditValue, [Is].EqualTo(id))
+            Assert.That(f.txtSeferPlaka.EditValue, [Is].EqualTo(id))
             Cikis(f, "01.05.2023", "08:30")
             f.txtAciklama.Text = "Toplantı"
             f.btnSeferKaydet.PerformClick()
@@ -333,7 +333,7 @@ Public Class AracSekmeTests
             Assert.That({f.txtseferid.Text, f.txtCikisTar.Text, f.txtCikisSaat.Text, f.txtCikisKm.Text, f.txtDonusTar.Text, f.txtDonusSaat.Text, f.txtToplamKm.Text, f.txtToplamSure.Text, f.txtGorevYeri.Text},
                         [Is].EqualTo({r.Rows(0)("SFRID").ToString, "01.05.2023", "08:30", "12500", "01.05.2023", "17:45", "240", "9 Saat 15 Dakika", "Ankara " & Ortak.Ek}))
             Assert.That(f.txtGorevli.EditValue, [Is].EqualTo(PerId("Test Görevli")))
-            f.btn_Sil.PerformClick()
+            f.btnSeferSil.PerformClick()
             Assert.That(Satirlar("TARC_SEFER", "ARACID", id).Rows.Count + f.GridView8.DataRowCount, [Is].EqualTo(0))
             Assert.That(f.txtseferid.Text, [Is].Empty)
             Dim yeni = "Ekrandaki Bilgi Kaydedilmemiş" & vbNewLine & "Yinede Yeni Kayıt Açmak İstediğinizden Emin Misiniz ?"
@@ -488,9 +488,9 @@ Public Class AracSekmeTests
     Public Sub Kural_SeferSuresiGeceyiAsar_EksikAlanlarReddedilir()
         Dim f = Kart(), id = CInt(f.txtid.Text)
         Using k As New Kullanici()
-            f.txt_plaka.EditValue = Nothing
+            f.txtSeferPlaka.EditValue = Nothing
             f.btnSeferKaydet.PerformClick()
-            f.txt_plaka.EditValue = id
+            f.txtSeferPlaka.EditValue = id
             f.txtCikisTar.Text = "01.05.2023"
             f.btnSeferKaydet.PerformClick()
             Dim bos As New List(Of Action) From {Sub() f.txtCikisKm.Text = "", Sub() f.txtGorevYeri.Text = "", Sub() f.txtGorevlendiren.EditValue = Nothing, Sub() f.txtGorevli.EditValue = Nothing}
