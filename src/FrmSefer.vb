@@ -27,8 +27,8 @@ Public Class FrmSefer
             ' read WITH(NOLOCK).
             Cmd.CommandText = "SELECT ARACID,PLAKA FROM  " & SirketName & "..TARC_BILGILERI WITH(NOLOCK) WHERE DURUMU IN ('Aktif','Serviste') ORDER BY PLAKA"
             Dim adp As New SqlDataAdapter(Cmd)
-            Dim tablo2 As New DataTable
-            adp.Fill(tablo2)
+            Dim plakalar As New DataTable
+            adp.Fill(plakalar)
             ' Both staff lookups list the HR database's staff; the destination lookup lists the
             ' destinations of earlier trips, from this form (GOREVYER) and from the vehicle card's
             ' trip tab (SFRGOREVYERI), each once.
@@ -48,7 +48,7 @@ Public Class FrmSefer
             txtGorevYeri.Properties.DataSource = yerler
             txtGorevYeri.Properties.ValueMember = "GOREVYER"
             txtGorevYeri.Properties.DisplayMember = "GOREVYER"
-            txtplaka.Properties.DataSource = tablo2
+            txtplaka.Properties.DataSource = plakalar
             ' The lookup holds ARACID as its value and shows PLAKA, so EditValue is the ID and
             ' Text is the plate.
             txtplaka.Properties.ValueMember = "ARACID"
@@ -178,14 +178,14 @@ Public Class FrmSefer
                 Cmd.Parameters.AddWithValue("@ARACPLAKA", txtplaka.Text.Trim)
                 ' Dates are sent as text in the form "yyyyMMdd HH:mm". For example, 5 Jan 2024
                 ' 14:30 becomes "20240105 14:30".
-                Cmd.Parameters.AddWithValue("@CIKISTAR", CDate(Me.txtCikisTar.EditValue.ToString).ToString("yyyyMMdd HH:mm"))
+                Cmd.Parameters.AddWithValue("@CIKISTAR", CDate(Me.txtCikisTar.EditValue).ToString("yyyyMMdd HH:mm"))
                 Cmd.ExecuteNonQuery()
                 Cmd.CommandText = "INSERT INTO " & Islemler.SirketName & "..TARC_SEFER(" & vbCrLf & vbCrLf &
                     "      ARACPLAKA,CIKISTAR,DONUSTAR,TOPLAMSURE,CIKISKM,DONUSKM,TOPLAMKM,GOREVYER,GOREVLENDIREN,GOREVLI,ACIKLAMA)" & vbCrLf &
                 "VALUES(@ARACPLAKA,@CIKISTAR," & vbCrLf & "@DONUSTAR,@TOPLAMSURE," & vbCrLf &
                 "@CIKISKM,@DONUSKM,@TOPLAMKM,@GOREVYER," & vbCrLf &
                 "@GOREVLENDIREN,@GOREVLI,@ACIKLAMA)"
-                Cmd.Parameters.AddWithValue("@DONUSTAR", CDate(Me.txtDonusTar.EditValue.ToString).ToString("yyyyMMdd HH:mm"))
+                Cmd.Parameters.AddWithValue("@DONUSTAR", CDate(Me.txtDonusTar.EditValue).ToString("yyyyMMdd HH:mm"))
                 Cmd.Parameters.AddWithValue("@TOPLAMSURE", Me.txtToplamSure.Text.Trim)
                 Cmd.Parameters.AddWithValue("@CIKISKM", Me.txtCikisKm.Text.Trim)
                 Cmd.Parameters.AddWithValue("@DONUSKM", Me.txtDonusKm.Text.Trim)

@@ -225,11 +225,8 @@ Partial Public Class frm_arac
                 ' With no images the loop runs from 0 to -1 and inserts nothing, so the vehicle is
                 ' left without photos after the delete above. Item numbers start at 1 and follow
                 ' the control's order.
-                For I As Integer = 0 To CInt(txtresim.Images.Count - 1)
-                    Dim RESIMLER As Byte()
-                    Dim img As Image
-                    img = txtresim.Images.Item(I)
-                    RESIMLER = Con.ImageToData(img)
+                For I As Integer = 0 To txtresim.Images.Count - 1
+                    Dim RESIMLER As Byte() = Con.ImageToData(txtresim.Images.Item(I))
                     komut.Parameters.Clear()
 
                     komut.CommandText = "INSERT INTO " & Islemler.SirketName & "..RESIMLER(RESIMMODUL,RESIMKONU,RESIMTIP,RESIMREFNO,RESIMITEMNO," &
@@ -300,11 +297,11 @@ Partial Public Class frm_arac
         komut.Parameters.AddWithValue("@SATCARFAX", txtsatfax.Text.Trim)
         komut.Parameters.AddWithValue("@SATALINMATAR", If(txtsatalinmatar.Text.Trim = "", "", CDate(txtsatalinmatar.Text.Trim).ToString("yyyyMMdd")))
         komut.Parameters.AddWithValue("@SATEVRAKNO", txtsatevrakno.Text.Trim)
-        komut.Parameters.AddWithValue("@SATFIYAT", Replace(CDec(vSATFIYAT).ToString, ",", "."))
-        komut.Parameters.AddWithValue("@SATMASRAF", Replace(CDec(vSATEKMASRAF).ToString, ",", "."))
+        komut.Parameters.AddWithValue("@SATFIYAT", Replace(vSATFIYAT.ToString, ",", "."))
+        komut.Parameters.AddWithValue("@SATMASRAF", Replace(vSATEKMASRAF.ToString, ",", "."))
         komut.Parameters.AddWithValue("@SATGARANTIBAS", If(txtsatgarantibaslangic.Text.Trim = "", "", CDate(txtsatgarantibaslangic.Text.Trim).ToString("yyyyMMdd")))
         komut.Parameters.AddWithValue("@SATGARANTIBIT", If(txtsatgarantibitis.Text.Trim = "", "", CDate(txtsatgarantibitis.Text.Trim).ToString("yyyyMMdd")))
-        komut.Parameters.AddWithValue("@SATKM", Replace(CDec(vSATKM).ToString, ",", "."))
+        komut.Parameters.AddWithValue("@SATKM", Replace(vSATKM.ToString, ",", "."))
         komut.Parameters.AddWithValue("@SATKMTAR", If(txtsatkmbaslangictar.Text.Trim = "", "", CDate(txtsatkmbaslangictar.Text.Trim).ToString("yyyyMMdd")))
         komut.Parameters.AddWithValue("@SATNOT", txtsatnot.Text.Trim)
         komut.Parameters.AddWithValue("@ARACNOT", txtnot.Text.Trim)

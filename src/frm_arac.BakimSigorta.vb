@@ -225,14 +225,14 @@ Partial Public Class frm_arac
                 Dim komut As New SqlClient.SqlCommand
                 komut.Connection = Baglan
                 komut.Parameters.AddWithValue("@ARACID", txtid.Text.Trim)
-                If e.Item.Name.ToString = "BarLargeButtonItem3" Then
+                If e.Item.Name = "BarLargeButtonItem3" Then
                     komut.CommandText = "select TOP 1 ARACID from " & Islemler.SirketName & "..TARC_BILGILERI WHERE ARACID>@ARACID ORDER BY ARACID ASC"
-                ElseIf e.Item.Name.ToString = "BarLargeButtonItem4" Then
+                ElseIf e.Item.Name = "BarLargeButtonItem4" Then
                     ' Greater-than with descending order yields the highest id of all.
                     komut.CommandText = "select TOP 1 ARACID from " & Islemler.SirketName & "..TARC_BILGILERI WHERE ARACID>@ARACID ORDER BY ARACID desc"
-                ElseIf e.Item.Name.ToString = "BarLargeButtonItem2" Then
+                ElseIf e.Item.Name = "BarLargeButtonItem2" Then
                     komut.CommandText = "select TOP 1 ARACID from " & Islemler.SirketName & "..TARC_BILGILERI WHERE ARACID<@ARACID ORDER BY ARACID desc"
-                ElseIf e.Item.Name.ToString = "BarLargeButtonItem1" Then
+                ElseIf e.Item.Name = "BarLargeButtonItem1" Then
                     ' Less-than with ascending order yields the lowest id of all.
                     komut.CommandText = "select TOP 1 ARACID from " & Islemler.SirketName & "..TARC_BILGILERI WHERE ARACID<@ARACID ORDER BY ARACID asc"
                 End If
@@ -397,7 +397,7 @@ Partial Public Class frm_arac
             komut.Parameters.AddWithValue("@ACIKLAMA", txtsigortaaciklama.Text.Trim)
             ' The amount stays a Decimal and then any comma becomes a dot. So 1234,5 under a
             ' comma-decimal culture is sent as "1234.5".
-            komut.Parameters.AddWithValue("@TUTAR", Replace(Convert.ToDecimal(tutar).ToString.Trim, ",", "."))
+            komut.Parameters.AddWithValue("@TUTAR", Replace(tutar.ToString.Trim, ",", "."))
             ' An empty or "0" id means a new policy; any other value updates that row.
             If txtsigortaid.Text.Trim = "" Or txtsigortaid.Text.Trim = "0" Then
                 komut.CommandText = "INSERT INTO " & Islemler.SirketName & "..TARC_SIGORTA(ARACID,TIP,BASTAR,BITTAR," & vbNewLine &
@@ -414,7 +414,7 @@ Partial Public Class frm_arac
                     "POLICENO=@POLICENO,FIRMA=@FIRMA,ACIKLAMA=@ACIKLAMA,TUTAR=@TUTAR" & vbNewLine &
                     "WHERE ARACID=@ARACID AND ID=@ID"
                 ' @ID is added only here because the insert does not use it.
-                komut.Parameters.AddWithValue("@ID", txtsigortaid.Text.ToString.Trim)
+                komut.Parameters.AddWithValue("@ID", txtsigortaid.Text.Trim)
                 komut.ExecuteNonQuery()
             End If
             ' The grid is reloaded after saving, ordered by end date.

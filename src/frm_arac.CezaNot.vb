@@ -69,7 +69,7 @@ Partial Public Class frm_arac
                 If MTVoku.Item("ODEMETURU").ToString.Trim = "" Then
                     txtmtvodemetip.SelectedIndex = -1
                 Else
-                    txtmtvodemetip.SelectedItem = MTVoku.Item("ODEMETURU").ToString.ToString
+                    txtmtvodemetip.SelectedItem = MTVoku.Item("ODEMETURU").ToString
                 End If
                 txtmtvtipi.EditValue = CInt(MTVoku.Item("TIPI").ToString)
                 txtmtvtutar.EditValue = CDec(MTVoku.Item("TUTAR").ToString)
@@ -110,9 +110,9 @@ Partial Public Class frm_arac
     Private Sub txtcezamaddeleri_EditValueChanged(sender As Object, e As EventArgs) Handles txtcezamaddeleri.EditValueChanged
         Try
             ' The selected article's text is copied into the description box and both tooltips.
-            txtcezamaddeaciklama.Text = txtcezamaddeleri.Text.ToString.Trim
-            txtcezamaddeleri.ToolTip = txtcezamaddeleri.Text.ToString.Trim
-            txtcezamaddeaciklama.ToolTip = txtcezamaddeleri.Text.ToString.Trim
+            txtcezamaddeaciklama.Text = txtcezamaddeleri.Text.Trim
+            txtcezamaddeleri.ToolTip = txtcezamaddeleri.Text.Trim
+            txtcezamaddeaciklama.ToolTip = txtcezamaddeleri.Text.Trim
         Catch ex As Exception
 
         End Try
@@ -215,7 +215,7 @@ Partial Public Class frm_arac
             ' The amount stays a Decimal and has its comma swapped for a dot, so the stored
             ' text uses a dot separator. For example, 1.250,50 becomes "1250,50" under a comma
             ' culture, then "1250.50".
-            komut.Parameters.AddWithValue("@CEZA_TUTAR", Replace(Convert.ToDecimal(tutar).ToString, ",", "."))
+            komut.Parameters.AddWithValue("@CEZA_TUTAR", Replace(tutar.ToString, ",", "."))
             komut.Parameters.AddWithValue("@CEZA_SURUCU", txtcezasurucu.Text.Trim)
             komut.Parameters.AddWithValue("@CEZA_ACIKLAMA", txtcezaaciklama.Text.Trim)
             komut.Parameters.AddWithValue("@CEZA_MADDESI", txtcezamaddeleri.EditValue.ToString.Trim)
@@ -224,7 +224,7 @@ Partial Public Class frm_arac
             komut.Parameters.AddWithValue("@CEZA_ODEMENO", txtcezaodemeno.Text.Trim)
             ' With no payment type selected, an empty string is stored.
             komut.Parameters.AddWithValue("@CEZA_ODEMETURU", If(txtcezaodemeturu.SelectedIndex = -1, "", txtcezaodemeturu.SelectedItem.ToString.Trim))
-            komut.Parameters.AddWithValue("@CEZA_ODEMETUTAR", Replace(Convert.ToDecimal(odentutar).ToString, ",", "."))
+            komut.Parameters.AddWithValue("@CEZA_ODEMETUTAR", Replace(odentutar.ToString, ",", "."))
             komut.Parameters.AddWithValue("@CEZA_ID", txtcezaid.Text.Trim)
             ' An empty or "0" id means the fine has not been stored yet, so it is inserted.
             ' Otherwise the row with that CEZA_ID is updated. @CEZA_ID is added in both cases, but
@@ -479,8 +479,8 @@ CEZA_ODEMETUTAR=@CEZA_ODEMETUTAR where CEZA_ID=@CEZA_ID"
 
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
-            Dim sqlselect = New SqlCommand
-            sqlselect.Connection = Baglan
+            Dim Cmd = New SqlCommand
+            Cmd.Connection = Baglan
             ' An empty txtid means no vehicle is loaded, so nothing is deleted.
             If txtid.Text = "" Then
 
@@ -490,9 +490,9 @@ CEZA_ODEMETUTAR=@CEZA_ODEMETUTAR where CEZA_ID=@CEZA_ID"
 
 
             Else
-                sqlselect.Parameters.AddWithValue("@ARACID", txtid.Text)
-                sqlselect.CommandText = "DELETE FROM " & Islemler.SirketName & "..TARC_BILGILERI WHERE ARACID= @ARACID"
-                sqlselect.ExecuteNonQuery()
+                Cmd.Parameters.AddWithValue("@ARACID", txtid.Text)
+                Cmd.CommandText = "DELETE FROM " & Islemler.SirketName & "..TARC_BILGILERI WHERE ARACID= @ARACID"
+                Cmd.ExecuteNonQuery()
                 ' The form is reset after the delete, so the deleted vehicle no longer shows.
                 yeni_arac()
                 Msg.Mesaj(Msg.Deleted)

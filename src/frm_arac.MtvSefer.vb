@@ -62,7 +62,7 @@ Partial Public Class frm_arac
                 ' Decimal.ToString follows the current culture. Under a comma-decimal culture,
                 ' 1234.5 becomes "1234,5", and the replace turns it into "1234.5". An unpaid entry
                 ' always stores "0", whatever was typed.
-                komut.Parameters.AddWithValue("@TUTAR", If(chkmtvodendi.Checked = True, Replace(Tutar.ToString.Trim, ",", ".").ToString, "0"))
+                komut.Parameters.AddWithValue("@TUTAR", If(chkmtvodendi.Checked = True, Replace(Tutar.ToString.Trim, ",", "."), "0"))
                 txtmtvid.Text = CInt(komut.ExecuteScalar).ToString
             Else
                 komut.Parameters.Clear()
@@ -80,7 +80,7 @@ Partial Public Class frm_arac
                 komut.Parameters.AddWithValue("@ODENDI", CStr(chkmtvodendi.Checked))
                 komut.Parameters.AddWithValue("@ODEMETURU", If(chkmtvodendi.Checked = True, txtmtvodemetip.SelectedItem.ToString.Trim, ""))
                 ' Same amount rule as the insert: the dot-decimal text when paid, otherwise "0".
-                komut.Parameters.AddWithValue("@TUTAR", If(chkmtvodendi.Checked = True, Replace(Tutar.ToString.Trim, ",", "."), "0").ToString)
+                komut.Parameters.AddWithValue("@TUTAR", If(chkmtvodendi.Checked = True, Replace(Tutar.ToString.Trim, ",", "."), "0"))
                 komut.Parameters.AddWithValue("@MTVID", txtmtvid.Text.Trim)
                 komut.ExecuteNonQuery()
             End If

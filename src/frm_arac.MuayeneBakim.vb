@@ -212,9 +212,8 @@ Partial Public Class frm_arac
     ''' </summary>
     Public Sub İndicator(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles GridView1.CustomDrawRowIndicator, GridView2.CustomDrawRowIndicator, GridView3.CustomDrawRowIndicator, GridView4.CustomDrawRowIndicator, GridView5.CustomDrawRowIndicator, GridView7.CustomDrawRowIndicator
         Try
-            Dim View As GridView = CType(sender, GridView)
             If e.Info.IsRowIndicator And e.RowHandle >= 0 Then
-                e.Info.DisplayText = (e.RowHandle + 1).ToString() : Dim DeğişecekBirŞey As Boolean = False
+                e.Info.DisplayText = (e.RowHandle + 1).ToString()
                 e.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
             End If
         Catch ex As Exception

@@ -138,14 +138,12 @@ WHERE PERID =@perid"
                 ' Item numbers start at 1, so three photos are saved as items 1, 2 and 3. This
                 ' loop runs on both the insert and the update path.
                 For I As Integer = 0 To txtlogo.Images.Count - 1
-                    Dim Img As Image = txtlogo.Images(I)
-                    Dim Data() As Byte = Con.ImageToData(Img)
+                    Dim Data() As Byte = Con.ImageToData(txtlogo.Images(I))
                     ' Parameters are cleared because the driver parameters, or @img from the
                     ' previous pass, are still on the shared command.
                     Cmd.Parameters.Clear()
                     Cmd.CommandText = "INSERT INTO " & Islemler.SirketName & "..RESIMLER(RESIMMODUL,RESIMKONU,RESIMTIP,RESIMREFNO,RESIMITEMNO,
 RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','" & I + 1 & "',@img,'')"
-                    Dim fStream As MemoryStream = New MemoryStream()
                     Cmd.Parameters.AddWithValue("@img", Data)
                     Cmd.ExecuteNonQuery()
                 Next

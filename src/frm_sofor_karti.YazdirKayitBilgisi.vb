@@ -26,8 +26,8 @@ Partial Public Class frm_sofor_karti
 
     Private Sub btnYazdir_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnYazdir.ItemClick
         Try
-            Dim ds As Form = New FrmListDizaynTip(Enums.Design.Moduller.SOFOR_KARTI, txtid.Text.Trim, "", "")
-            ds.ShowDialog()
+            Dim frm As Form = New FrmListDizaynTip(Enums.Design.Moduller.SOFOR_KARTI, txtid.Text.Trim, "", "")
+            frm.ShowDialog()
         Catch ex As Exception
             Msg.Hata(ex)
         End Try
@@ -39,8 +39,8 @@ Partial Public Class frm_sofor_karti
             ' ignores the double-click.
             If txtlogo.Images.Count = 0 Then
             Else
-                Dim ds As Form = New frm_ImageView(txtlogo)
-                ds.ShowDialog()
+                Dim frm As Form = New frm_ImageView(txtlogo)
+                frm.ShowDialog()
             End If
         Catch ex As Exception
             Msg.Hata(ex)
@@ -51,8 +51,8 @@ Partial Public Class frm_sofor_karti
         Try
             ' This button is not tied to the id field, so an empty or non-numeric id makes CInt
             ' throw, which the Catch reports through Msg.Hata.
-            Dim ds As Form = New frm_arac_kayitbil(CInt(txtid.Text.Trim), Enums.Design.Moduller.SOFOR_KARTI)
-            ds.ShowDialog()
+            Dim frm As Form = New frm_arac_kayitbil(CInt(txtid.Text.Trim), Enums.Design.Moduller.SOFOR_KARTI)
+            frm.ShowDialog()
 
         Catch ex As Exception
             Msg.Hata(ex)

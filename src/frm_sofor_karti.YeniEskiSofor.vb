@@ -164,8 +164,6 @@ Partial Public Class frm_sofor_karti
             Baglan.Open()
 
             Dim cmd As New SqlClient.SqlCommand
-            Dim degerokuma As String = ""
-
             cmd.Connection = Baglan
             cmd.Parameters.AddWithValue("@id", CStr(id))
             cmd.CommandText = "select top 1 * from " & Islemler.SirketName & "..TARC_SOFOR WITH(NOLOCK) WHERE PERID=@id"
@@ -184,9 +182,8 @@ Partial Public Class frm_sofor_karti
                 txtbabaadi.Text = dr("PERBABAADI").ToString.Trim
                 txtanaadi.Text = dr("PERANNEADI").ToString.Trim
 
-                degerokuma = dr("PERCINSIYET").ToString.Trim
                 ' Any value other than "Erkek", including an empty one, selects the second entry.
-                If degerokuma = "Erkek" Then txtCinsiyet.SelectedIndex = 0 Else txtCinsiyet.SelectedIndex = 1
+                If dr("PERCINSIYET").ToString.Trim = "Erkek" Then txtCinsiyet.SelectedIndex = 0 Else txtCinsiyet.SelectedIndex = 1
 
                 txtmedenihali.SelectedItem = dr("PERMEDENIHAL").ToString.Trim
 
