@@ -266,10 +266,10 @@ Partial Public Class frm_arac
     End Sub
     Private Sub btnFotoEkle_Click(sender As Object, e As EventArgs) Handles btnFotoEkle.Click
         Try
-            Dim top As OpenFileDialog = New OpenFileDialog()
-            top.Multiselect = True
-            If top.ShowDialog() = DialogResult.OK Then
-                For Each sFileName As String In top.FileNames
+            Dim OpenDlg As OpenFileDialog = New OpenFileDialog()
+            OpenDlg.Multiselect = True
+            If OpenDlg.ShowDialog() = DialogResult.OK Then
+                For Each sFileName As String In OpenDlg.FileNames
                     ' Image.FromFile keeps each file open while the image lives. A file that fails
                     ' to load ends the loop with an error message, and the images added before it
                     ' stay.

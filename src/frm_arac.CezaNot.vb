@@ -400,14 +400,14 @@ CEZA_ODEMETUTAR=@CEZA_ODEMETUTAR where CEZA_ID=@CEZA_ID"
 
     Private Sub BarButtonItem2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem2.ItemClick
         Try
-            Dim choofdlog As New OpenFileDialog()
-            choofdlog.Filter = "Metin Dosyaları (*.txt)|*.txt"
-            choofdlog.DefaultExt = "txt"
-            If choofdlog.ShowDialog() = DialogResult.OK Then
+            Dim OpenDlg As New OpenFileDialog()
+            OpenDlg.Filter = "Metin Dosyaları (*.txt)|*.txt"
+            OpenDlg.DefaultExt = "txt"
+            If OpenDlg.ShowDialog() = DialogResult.OK Then
                 Dim sr As System.IO.StreamReader
                 ' Encoding.Default is the system ANSI code page, the same encoding the note save
                 ' uses.
-                sr = New IO.StreamReader(choofdlog.FileName, System.Text.Encoding.Default)
+                sr = New IO.StreamReader(OpenDlg.FileName, System.Text.Encoding.Default)
                 txtnot.Text = sr.ReadToEnd()
                 sr.Close()
             Else

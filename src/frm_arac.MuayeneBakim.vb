@@ -85,15 +85,15 @@ Partial Public Class frm_arac
             ' class-level one.
             Dim komut As New SqlClient.SqlCommand
             komut.Connection = Baglan
-            Dim EBelgeID As Integer = 0
+            Dim MuayeneID As Integer = 0
             ' An empty inspection id means a new row (INSERT). Otherwise the row with that TUVID
             ' is updated.
             If txttuvid.Text.Trim = "" Then
-                EBelgeID = 0
+                MuayeneID = 0
             Else
-                EBelgeID = CInt(txttuvid.Text.Trim)
+                MuayeneID = CInt(txttuvid.Text.Trim)
             End If
-            If EBelgeID = 0 Then
+            If MuayeneID = 0 Then
                 ' The insert and scope_identity() run in one batch, so ExecuteScalar returns the
                 ' TUVID created by this statement.
                 komut.CommandText = "INSERT INTO " & Islemler.SirketName & "..TARC_TUV(TUVARACID,TUVTAR,TUVBITTAR,TUVTUTAR,TUVKUSUR,TUVSONUC)" & vbNewLine & _
@@ -110,7 +110,7 @@ Partial Public Class frm_arac
                 komut.Parameters.AddWithValue("@TUVTUTAR", Replace(CDec(txttuvtutar.Text.Trim).ToString().Trim(), ",", "."))
                 komut.Parameters.AddWithValue("@TUVKUSUR", txttuvkusur.Text.Trim)
                 komut.Parameters.AddWithValue("@TUVSONUC", txttuvsonuc.Text.Trim)
-                EBelgeID = CInt(komut.ExecuteScalar())
+                MuayeneID = CInt(komut.ExecuteScalar())
             Else
                 komut.CommandText = "UPDATE " & Islemler.SirketName & "..TARC_TUV" & vbNewLine & _
                      "SET TUVARACID=@TUVARACID," & vbNewLine & _
@@ -123,12 +123,12 @@ Partial Public Class frm_arac
                 komut.Parameters.AddWithValue("@TUVTUTAR", Replace(CDec(txttuvtutar.EditValue).ToString().Trim(), ",", "."))
                 komut.Parameters.AddWithValue("@TUVKUSUR", txttuvkusur.Text.Trim)
                 komut.Parameters.AddWithValue("@TUVSONUC", txttuvsonuc.Text.Trim)
-                komut.Parameters.AddWithValue("@TUVID", EBelgeID)
+                komut.Parameters.AddWithValue("@TUVID", MuayeneID)
                 komut.ExecuteNonQuery()
             End If
             ' Writing the new id back makes a second save on the same record update it instead of
             ' inserting a duplicate.
-            txttuvid.Text = EBelgeID.ToString.Trim
+            txttuvid.Text = MuayeneID.ToString.Trim
             ' A failed grid refresh is swallowed, so the save message still appears after the row
             ' has been stored.
             Try
@@ -301,12 +301,12 @@ Partial Public Class frm_arac
                 Exit Sub
             End If
 
-            Dim EBelgeID As Integer = 0
+            Dim BakimFisID As Integer = 0
             ' "0" counts as a new slip, just like an empty id.
             If txtbakimid.Text.Trim = "" Or txtbakimid.Text.Trim = "0" Then
-                EBelgeID = 0
+                BakimFisID = 0
             Else
-                EBelgeID = CInt(txtbakimid.Text.Trim)
+                BakimFisID = CInt(txtbakimid.Text.Trim)
             End If
 
             ' One transaction covers deleting the old lines, writing the header and inserting the
@@ -319,10 +319,10 @@ Partial Public Class frm_arac
                 ' An edited slip replaces all of its lines: the old rows are deleted and every
                 ' filled grid row is inserted again, so each save gives the lines new BAKHARID
                 ' values.
-                If EBelgeID > 0 Then
+                If BakimFisID > 0 Then
                     komut.Parameters.Clear()
                     komut.CommandText = "DELETE FROM " & Islemler.SirketName & "..TARC_BAKHAR WHERE BAKHARFISID=@BAKHARFISID"
-                    komut.Parameters.AddWithValue("@BAKHARFISID", EBelgeID)
+                    komut.Parameters.AddWithValue("@BAKHARFISID", BakimFisID)
                     komut.ExecuteNonQuery()
                     komut.Parameters.Clear()
                     komut.CommandText = "update " & Islemler.SirketName & "..TARC_BAKFIS SET " & vbNewLine & _
@@ -339,7 +339,7 @@ Partial Public Class frm_arac
                     komut.Parameters.AddWithValue("@BAKFISKM", Replace(CDec(txtbakimkm.Text.Trim).ToString().Trim(), ",", "."))
                     komut.Parameters.AddWithValue("@BAKFISACIKLAMA", txtbakimaciklama.Text.Trim)
                     komut.Parameters.AddWithValue("@BAKFISEVRAKNO", txtbakimevrakno.Text.Trim)
-                    komut.Parameters.AddWithValue("@BAKFISID", EBelgeID) : komut.ExecuteNonQuery()
+                    komut.Parameters.AddWithValue("@BAKFISID", BakimFisID) : komut.ExecuteNonQuery()
 
 
                 Else
@@ -356,7 +356,7 @@ Partial Public Class frm_arac
                     komut.Parameters.AddWithValue("@BAKFISACIKLAMA", txtbakimaciklama.Text.Trim)
                     komut.Parameters.AddWithValue("@BAKFISEVRAKNO", txtbakimevrakno.Text.Trim)
                     ' SCOPE_IDENTITY() comes back as a decimal and is narrowed here to Integer.
-                    EBelgeID = komut.ExecuteScalar()
+                    BakimFisID = komut.ExecuteScalar()
 
                 End If
 
@@ -372,7 +372,7 @@ Partial Public Class frm_arac
                         komut.Parameters.Clear()
                         komut.CommandText = "INSERT INTO " & Islemler.SirketName & "..TARC_BAKHAR(BAKHARFISID, BAKHARMASRAF, BAKHARACIKLAMA, BAKHARTUTAR)" & vbNewLine & _
                             "VALUES(@BAKHARFISID,@BAKHARMASRAF,@BAKHARACIKLAMA,@BAKHARTUTAR)"
-                        komut.Parameters.AddWithValue("@BAKHARFISID", EBelgeID)
+                        komut.Parameters.AddWithValue("@BAKHARFISID", BakimFisID)
                         komut.Parameters.AddWithValue("@BAKHARMASRAF", arcbakimmasraf)
                         komut.Parameters.AddWithValue("@BAKHARACIKLAMA", arcbakimmasrafaciklama)
                         komut.Parameters.AddWithValue("@BAKHARTUTAR", Replace(arcbakimmasraftutar.ToString().Trim(), ",", "."))
@@ -397,7 +397,7 @@ Partial Public Class frm_arac
                 End Try
 
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
-                txtbakimid.Text = EBelgeID.ToString.Trim
+                txtbakimid.Text = BakimFisID.ToString.Trim
 
                 Msg.Mesaj(Msg.Saved, False)
 
@@ -457,7 +457,7 @@ Partial Public Class frm_arac
     ''' </summary>
     Private Sub GridControl7_DoubleClick(sender As Object, e As EventArgs) Handles GridControl7.DoubleClick
         Try
-            Dim EBelgeID As Integer = CInt(GridView7.GetFocusedRowCellValue("BAKFISID").ToString)
+            Dim BakimFisID As Integer = CInt(GridView7.GetFocusedRowCellValue("BAKFISID").ToString)
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Baglan.Open()
             Dim komut As New SqlClient.SqlCommand
@@ -465,7 +465,7 @@ Partial Public Class frm_arac
 
             komut.Connection = Baglan
             komut.CommandText = "select top 1 * from " & Islemler.SirketName & "..TARC_BAKFIS WITH(NOLOCK) WHERE BAKFISID=@BAKFISID"
-            komut.Parameters.AddWithValue("@BAKFISID", EBelgeID)
+            komut.Parameters.AddWithValue("@BAKFISID", BakimFisID)
             dr = komut.ExecuteReader
             ' The reader is closed before the same command is reused for the line query.
             If dr.Read Then
@@ -483,7 +483,7 @@ Partial Public Class frm_arac
 
                 komut.Parameters.Clear()
                 komut.CommandText = "select * from " & Islemler.SirketName & "..TARC_BAKHAR with(nolock) where BAKHARFISID=@BAKHARFISID order by BAKHARID asc"
-                komut.Parameters.AddWithValue("@BAKHARFISID", EBelgeID)
+                komut.Parameters.AddWithValue("@BAKHARFISID", BakimFisID)
                 Dim da As New SqlDataAdapter(komut)
                 Dim dt0 As New DataTable : da.Fill(dt0)
                 ' The connection is closed before binding, because Fill has already copied the
