@@ -83,7 +83,7 @@ Partial Class frm_sofor_karti
     Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents btnFotoSil As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents btnFotoEkle As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents txtlogo As DevExpress.XtraEditors.Controls.ImageSlider
+    Friend WithEvents txtresim As DevExpress.XtraEditors.Controls.ImageSlider
     Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
     Friend WithEvents txtRaporTar As DevExpress.XtraEditors.DateEdit
     Friend WithEvents txtPsikoGecerlilik As DevExpress.XtraEditors.DateEdit

@@ -137,8 +137,8 @@ WHERE PERID =@perid"
 
                 ' Item numbers start at 1, so three photos are saved as items 1, 2 and 3. This
                 ' loop runs on both the insert and the update path.
-                For I As Integer = 0 To txtlogo.Images.Count - 1
-                    Dim Data() As Byte = Con.ImageToData(txtlogo.Images(I))
+                For I As Integer = 0 To txtresim.Images.Count - 1
+                    Dim Data() As Byte = Con.ImageToData(txtresim.Images(I))
                     ' Parameters are cleared because the driver parameters, or @img from the
                     ' previous pass, are still on the shared command.
                     Cmd.Parameters.Clear()
@@ -296,7 +296,7 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
                 For Each File In OpenDlg.FileNames
                     ' Image.FromFile keeps each file locked for as long as the image is held in
                     ' the list.
-                    txtlogo.Images.Add(Image.FromFile(File))
+                    txtresim.Images.Add(Image.FromFile(File))
                 Next
             End If
         Catch ex As Exception
@@ -307,7 +307,7 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
     Private Sub btnFotoSil_Click(sender As Object, e As EventArgs) Handles btnFotoSil.Click
         Try
             If Msg.Sor("Fotoğrafı Silmek İstediğinize Emin Misiniz ?", False) = DialogResult.OK Then
-                txtlogo.Images.RemoveAt(txtlogo.CurrentImageIndex)
+                txtresim.Images.RemoveAt(txtresim.CurrentImageIndex)
             Else
                 Exit Sub
             End If
@@ -318,9 +318,9 @@ RESIMDETAY,RESIMACIKLAMA) VALUES('" & 120 & "','" & 2 & "',1,'" & SOFORNO & "','
     ''' <summary>
     ''' The delete-photo button stays enabled only while at least one photo is loaded.
     ''' </summary>
-    Private Sub txtlogo_ImageChanged(sender As Object, e As ImageChangedEventArgs) Handles txtlogo.ImageChanged
+    Private Sub txtresim_ImageChanged(sender As Object, e As ImageChangedEventArgs) Handles txtresim.ImageChanged
         Try
-            If txtlogo.Images.Count = 0 Then
+            If txtresim.Images.Count = 0 Then
                 btnFotoSil.Enabled = False
             Else
                 btnFotoSil.Enabled = True

@@ -33,13 +33,13 @@ Partial Public Class frm_sofor_karti
         End Try
     End Sub
 
-    Private Sub txtlogo_DoubleClick(sender As Object, e As EventArgs) Handles txtlogo.DoubleClick
+    Private Sub txtresim_DoubleClick(sender As Object, e As EventArgs) Handles txtresim.DoubleClick
         Try
             ' The viewer opens only when the slider holds at least one image; an empty slider
             ' ignores the double-click.
-            If txtlogo.Images.Count = 0 Then
+            If txtresim.Images.Count = 0 Then
             Else
-                Dim frm As Form = New frm_ImageView(txtlogo)
+                Dim frm As Form = New frm_ImageView(txtresim)
                 frm.ShowDialog()
             End If
         Catch ex As Exception

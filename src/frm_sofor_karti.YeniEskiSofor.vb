@@ -135,8 +135,8 @@ Partial Public Class frm_sofor_karti
             Next
 
             ' The slider always ends with the placeholder image on a new card.
-            txtlogo.Images.Clear()
-            txtlogo.Images.Add(My.Resources.Resources.ResimYok)
+            txtresim.Images.Clear()
+            txtresim.Images.Add(My.Resources.Resources.ResimYok)
 
             ' These defaults must come after the loops, which set every combo to -1.
             txtCinsiyet.SelectedIndex = 0
@@ -226,7 +226,7 @@ Partial Public Class frm_sofor_karti
                 dr.Close()
                 XtraTabControl1.SelectedTabPage = XtraTabPage1
 
-                txtlogo.Images.Clear()
+                txtresim.Images.Clear()
 
                 ' The photo query reuses this command, so @id still holds the driver id. Rows come
                 ' back in RESIMITEMNO order, which sets the slider order.
@@ -235,14 +235,14 @@ Partial Public Class frm_sofor_karti
                 da.Fill(dt)
                 ' No photos leaves the slider empty, without the placeholder that yeni_sofor adds.
                 If dt.Rows.Count = 0 Then
-                    txtlogo.Images.Clear()
+                    txtresim.Images.Clear()
                 Else
                     For i As Integer = 0 To dt.Rows.Count - 1
                         Dim b As Byte() = dt.Rows(i).Item(0)
                         ' The stream is left open because Image.FromStream needs its stream for as
                         ' long as the image is used.
                         Dim ms As New MemoryStream(b)
-                        txtlogo.Images.Add(Image.FromStream(ms))
+                        txtresim.Images.Add(Image.FromStream(ms))
                     Next
                 End If
 

@@ -96,7 +96,7 @@ Partial Class frm_sofor_karti
         Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
         Me.btnFotoSil = New DevExpress.XtraEditors.SimpleButton()
         Me.btnFotoEkle = New DevExpress.XtraEditors.SimpleButton()
-        Me.txtlogo = New DevExpress.XtraEditors.Controls.ImageSlider()
+        Me.txtresim = New DevExpress.XtraEditors.Controls.ImageSlider()
         Me.XtraTabPage2 = New DevExpress.XtraTab.XtraTabPage()
         Me.GroupControl4 = New DevExpress.XtraEditors.GroupControl()
         Me.txtRaporTar = New DevExpress.XtraEditors.DateEdit()
@@ -153,7 +153,7 @@ Partial Class frm_sofor_karti
         CType(Me.txtanaadi.Properties, ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtbabaadi.Properties, ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtad.Properties, ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.txtlogo, ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtresim, ComponentModel.ISupportInitialize).BeginInit()
         Me.XtraTabPage2.SuspendLayout()
         CType(Me.GroupControl4, ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupControl4.SuspendLayout()
@@ -499,7 +499,7 @@ Partial Class frm_sofor_karti
         Me.XtraTabPage1.Controls.Add(Me.GroupControl1)
         Me.XtraTabPage1.Controls.Add(Me.btnFotoSil)
         Me.XtraTabPage1.Controls.Add(Me.btnFotoEkle)
-        Me.XtraTabPage1.Controls.Add(Me.txtlogo)
+        Me.XtraTabPage1.Controls.Add(Me.txtresim)
         Me.XtraTabPage1.ImageOptions.Image = My.Resources.Resources.contact_32x32
         Me.XtraTabPage1.Name = "XtraTabPage1"
         Me.XtraTabPage1.Size = New System.Drawing.Size(619, 355)
@@ -847,16 +847,16 @@ Partial Class frm_sofor_karti
         Me.btnFotoEkle.TabIndex = 21
         Me.btnFotoEkle.Text = "Ekle"
         '
-        'txtlogo
+        'txtresim
         '
-        Me.txtlogo.Appearance.BackColor = System.Drawing.Color.White
-        Me.txtlogo.Appearance.Options.UseBackColor = True
-        Me.txtlogo.LayoutMode = DevExpress.Utils.Drawing.ImageLayoutMode.Default
-        Me.txtlogo.Location = New System.Drawing.Point(3, 8)
-        Me.txtlogo.Name = "txtlogo"
-        Me.txtlogo.Size = New System.Drawing.Size(160, 160)
-        Me.txtlogo.TabIndex = 20
-        Me.txtlogo.Text = "ımageSlider1"
+        Me.txtresim.Appearance.BackColor = System.Drawing.Color.White
+        Me.txtresim.Appearance.Options.UseBackColor = True
+        Me.txtresim.LayoutMode = DevExpress.Utils.Drawing.ImageLayoutMode.Default
+        Me.txtresim.Location = New System.Drawing.Point(3, 8)
+        Me.txtresim.Name = "txtresim"
+        Me.txtresim.Size = New System.Drawing.Size(160, 160)
+        Me.txtresim.TabIndex = 20
+        Me.txtresim.Text = "ımageSlider1"
         '
         'XtraTabPage2
         '
@@ -1090,7 +1090,7 @@ Partial Class frm_sofor_karti
         CType(Me.txtanaadi.Properties, ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtbabaadi.Properties, ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtad.Properties, ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.txtlogo, ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtresim, ComponentModel.ISupportInitialize).EndInit()
         Me.XtraTabPage2.ResumeLayout(False)
         CType(Me.GroupControl4, ComponentModel.ISupportInitialize).EndInit()
         Me.GroupControl4.ResumeLayout(False)
